@@ -1,0 +1,57 @@
+Partial Class Form1
+    Inherits System.Windows.Forms.Form
+
+    Friend WithEvents Label90 As Label
+    Friend WithEvents Label91 As Label
+    Friend WithEvents Label85 As Label
+    Friend WithEvents TBIMP1 As TextBox
+    Friend WithEvents TestImpulseBox As TextBox
+    Friend WithEvents CBSamp1 As ComboBox
+    Friend WithEvents MsBdvtComboBox As ComboBox
+    Friend WithEvents TBSVolt1 As TextBox
+    Friend WithEvents CBComp1 As ComboBox
+    Friend WithEvents TBAStart1 As TextBox
+    Friend WithEvents TBZStart1 As TextBox
+    Friend WithEvents TBCorstart1 As TextBox
+    Friend WithEvents TBAEnde1 As TextBox
+    Friend WithEvents TBZEnde1 As TextBox
+    Friend WithEvents CBMSTrig As ComboBox
+    Friend WithEvents TBMSDelay As TextBox
+    Friend WithEvents Label93 As Label
+    Friend WithEvents Label92 As Label
+    Friend WithEvents MsEImpBox As TextBox
+    Friend WithEvents SVadjComboBox As ComboBox
+    Friend WithEvents CBMSWave As ComboBox
+    Friend WithEvents BdviBox As TextBox
+    Friend WithEvents TBSEnd1 As TextBox
+    Friend WithEvents Label60 As Label
+    Friend WithEvents Label61 As Label
+    Friend WithEvents Label62 As Label
+    Friend WithEvents Label86 As Label
+    Friend WithEvents Label87 As Label
+    Friend WithEvents ALimitBox As TextBox
+    Friend WithEvents ZLimitBox As TextBox
+    Friend WithEvents CorLimitBox As TextBox
+    Friend WithEvents PLimitBox As TextBox
+    Friend WithEvents CBAstate1 As ComboBox
+    Friend WithEvents CBZState1 As ComboBox
+    Friend WithEvents CBCorState1 As ComboBox
+    Friend WithEvents CBPState1 As ComboBox
+    Friend WithEvents TBMSStep1 As TextBox
+    Friend WithEvents TBMEAS As TabPage
+    Friend WithEvents CurrentTableLayout As TableLayoutPanel
+    Friend WithEvents Label6 As Label
+    Friend WithEvents Button1 As Button
+    Friend WithEvents ScopeButton As Button
+    Friend WithEvents BTStOsam As Button
+    Friend WithEvents BTSTSeq As Button
+    Friend WithEvents BTStStart As Button
+    Friend WithEvents ChooseButton As Button
+    Friend WithEvents TB1Voltpeak As TextBox
+    Friend WithEvents TB1Testpeak As TextBox
+    Friend WithEvents Label23 As Label
+    Friend WithEvents Label24 As Label
+    Friend WithEvents Label25 As Label
+    Friend WithEvents Label37 As Label
+    Friend WithEvents MBox As TextBox
+End Class

@@ -1,0 +1,50 @@
+Partial Class Form1
+    Inherits System.Windows.Forms.Form
+
+    Friend WithEvents ValueLabel2 As System.Windows.Forms.Label
+    Friend WithEvents ValueLabel3 As System.Windows.Forms.Label
+    Friend WithEvents ValueLabel4 As System.Windows.Forms.Label
+    Friend WithEvents UnitLabel11 As System.Windows.Forms.Label
+    Friend WithEvents UnitLabel22 As System.Windows.Forms.Label
+    Friend WithEvents UnitLabel33 As System.Windows.Forms.Label
+    Friend WithEvents UnitLabel44 As System.Windows.Forms.Label
+    Friend WithEvents TBAStart2 As System.Windows.Forms.TextBox
+    Friend WithEvents TBAStart3 As System.Windows.Forms.TextBox
+    Friend WithEvents TBAStart4 As System.Windows.Forms.TextBox
+    Friend WithEvents TBAEnde2 As System.Windows.Forms.TextBox
+    Friend WithEvents TBAEnde3 As System.Windows.Forms.TextBox
+    Friend WithEvents TBAEnde4 As System.Windows.Forms.TextBox
+    Friend WithEvents TBZStart2 As System.Windows.Forms.TextBox
+    Friend WithEvents TBZStart3 As System.Windows.Forms.TextBox
+    Friend WithEvents TBZStart4 As System.Windows.Forms.TextBox
+    Friend WithEvents TBZEnde2 As System.Windows.Forms.TextBox
+    Friend WithEvents TBZEnde3 As System.Windows.Forms.TextBox
+    Friend WithEvents TBZEnde4 As System.Windows.Forms.TextBox
+    Friend WithEvents TBCorstart2 As System.Windows.Forms.TextBox
+    Friend WithEvents TBCorstart3 As System.Windows.Forms.TextBox
+    Friend WithEvents TBCorstart4 As System.Windows.Forms.TextBox
+    Friend WithEvents TBPPos2 As System.Windows.Forms.TextBox
+    Friend WithEvents TBPPos3 As System.Windows.Forms.TextBox
+    Friend WithEvents TBPPos4 As System.Windows.Forms.TextBox
+    Friend WithEvents Label84 As System.Windows.Forms.Label
+    Friend WithEvents Label88 As System.Windows.Forms.Label
+    Friend WithEvents CorridorModeCombo As System.Windows.Forms.ComboBox
+    Friend WithEvents CBComp2 As System.Windows.Forms.ComboBox
+    Friend WithEvents CBComp3 As System.Windows.Forms.ComboBox
+    Friend WithEvents CBComp4 As System.Windows.Forms.ComboBox
+    Friend WithEvents CBAstate2 As System.Windows.Forms.ComboBox
+    Friend WithEvents CBAstate3 As System.Windows.Forms.ComboBox
+    Friend WithEvents CBAstate4 As System.Windows.Forms.ComboBox
+    Friend WithEvents AxisLimitBox2 As System.Windows.Forms.TextBox
+    Friend WithEvents AxisLimitBox3 As System.Windows.Forms.TextBox
+    Friend WithEvents AxisLimitBox4 As System.Windows.Forms.TextBox
+    Friend WithEvents CBZState2 As System.Windows.Forms.ComboBox
+    Friend WithEvents CBZState3 As System.Windows.Forms.ComboBox
+    Friend WithEvents CBZState4 As System.Windows.Forms.ComboBox
+    Friend WithEvents ZoneLimitBox2 As System.Windows.Forms.TextBox
+    Friend WithEvents ZoneLimitBox3 As System.Windows.Forms.TextBox
+    Friend WithEvents ZoneLimitBox4 As System.Windows.Forms.TextBox
+    Friend WithEvents CBCorState2 As System.Windows.Forms.ComboBox
+    Friend WithEvents CBCorState3 As System.Windows.Forms.ComboBox
+    Friend WithEvents CBCorState4 As System.Windows.Forms.ComboBox
+End Class

@@ -1,0 +1,6 @@
+''' <summary>
+''' Splash form; its banner and text are set in the designer file.
+''' </summary>
+Public Class StartAnzeige
+
+End Class
