@@ -96,10 +96,9 @@ Public Class FROption
         Inidatei.WertSchreiben("Com", "Parity", Communication.Parity)
         Inidatei.WertSchreiben("Com", "Anschluss", Communication.Abschluss)
         Inidatei.WertSchreiben("LAN", "Port", CStr(Communication.Port))
-        Inidatei.WertSchreiben("Com", "TCPIP", Communication.TCPIP)
+        Inidatei.WertSchreiben("LAN", "TCPIP", Communication.TCPIP)
         Inidatei.WertSchreiben("Allg", "MROption", CStr(General.MROption))
-        ' The series file is stored under the key "Standard" here, while BTFest_Click writes it
-        ' under "FMessreihe".
+        ' The series file is stored under the key "Standard", which Form1_Load reads.
         Inidatei.WertSchreiben("Allg", "Standard", TBFest.Text)
         ' These three values are already kept current by the checkbox, radio and button handlers.
         Inidatei.WertSchreiben("Allg", "Kurveladen", General.KurveLaden)
@@ -213,7 +212,7 @@ Public Class FROption
 
             TBFest.Text = s1.FileName
             ' This is written to the INI file at once, without waiting for the save button.
-            Inidatei.WertSchreiben("Allg", "FMessreihe", TBFest.Text)
+            Inidatei.WertSchreiben("Allg", "Standard", TBFest.Text)
             General.Fmessreihe = TBFest.Text
 
         End If

@@ -18,7 +18,7 @@ Partial Public Class Form1
             If Not My.Computer.FileSystem.DirectoryExists("C:\Programdata\Talsavex") Then
                 My.Computer.FileSystem.CreateDirectory("C:\Programdata\Talsavex")
             End If
-            Inidatei.WertSchreiben("COM", "PORT", "COM1")
+            Inidatei.WertSchreiben("COM", "ComPort", "COM1")
         End If
         General.CsvFile = Inidatei.WertLesen("Allg", "CSV", "", 1024)
         General.Prüfling = Inidatei.WertLesen("Allg", "Prüfling", "", 1024)
@@ -27,14 +27,14 @@ Partial Public Class Form1
         TBPrüfer.Text = General.Prüfer
         General.Batch = Inidatei.WertLesen("Allg", "Batch", "", 1024)
         TBBatch.Text = General.Batch
-        General.Fest_St = CBool(Inidatei.WertLesen("Allg", "Fest", "Fest", 1024))
+        General.Fest_St = CBool(Inidatei.WertLesen("Allg", "Fest", "False", 1024))
         General.MROption = CInt(Inidatei.WertLesen("Allg", "MROption", "1", 1024))
         General.Fmessreihe = Inidatei.WertLesen("Allg", "Standard", "", 1024)
         General.CSV = Inidatei.WertLesen("Allg", "Csv", "Aus", 1024)
         General.KurveLaden = Inidatei.WertLesen("Allg", "Kurveladen", "Aus", 1024)
         General.ExcelPfad = Inidatei.WertLesen("Allg", "ExcelPfad", "C:\User\Dokument", 1024)
         Communication.ComPort = Inidatei.WertLesen("COM", "ComPort", "COM1", 20)
-        Communication.Boud = CInt(Inidatei.WertLesen("COM", "Boud", "38600", 20))
+        Communication.Boud = CInt(Inidatei.WertLesen("COM", "Boud", "38400", 20))
         Communication.DataBit = CInt(Inidatei.WertLesen("COM", "Databit", "8", 20))
         Communication.StopBit = CInt(Inidatei.WertLesen("COM", "Stopbit", "1", 20))
         Communication.TxTerm = Inidatei.WertLesen("COM", "TxTerm", "LF", 10)
@@ -369,7 +369,6 @@ Partial Public Class Form1
 
                 If .Expired Then
                     MsgBox(My.Resources.ResEngl.Testbeendet)
-                    FrmMain.ShowDialog()
                     form2.ShowDialog()
                     If .IsRegistered = False Then End
                 End If

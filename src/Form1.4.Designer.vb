@@ -5,7 +5,7 @@ Partial Class Form1
     Friend WithEvents Label91 As Label
     Friend WithEvents Label85 As Label
     Friend WithEvents TBIMP1 As TextBox
-    Friend WithEvents TestImpulseBox As TextBox
+    Friend WithEvents TBTImp1 As TextBox
     Friend WithEvents CBSamp1 As ComboBox
     Friend WithEvents MsBdvtComboBox As ComboBox
     Friend WithEvents TBSVolt1 As TextBox
@@ -19,20 +19,20 @@ Partial Class Form1
     Friend WithEvents TBMSDelay As TextBox
     Friend WithEvents Label93 As Label
     Friend WithEvents Label92 As Label
-    Friend WithEvents MsEImpBox As TextBox
+    Friend WithEvents TBMSEImp1 As TextBox
     Friend WithEvents SVadjComboBox As ComboBox
     Friend WithEvents CBMSWave As ComboBox
-    Friend WithEvents BdviBox As TextBox
+    Friend WithEvents TBBDVI1 As TextBox
     Friend WithEvents TBSEnd1 As TextBox
     Friend WithEvents Label60 As Label
     Friend WithEvents Label61 As Label
     Friend WithEvents Label62 As Label
     Friend WithEvents Label86 As Label
     Friend WithEvents Label87 As Label
-    Friend WithEvents ALimitBox As TextBox
-    Friend WithEvents ZLimitBox As TextBox
-    Friend WithEvents CorLimitBox As TextBox
-    Friend WithEvents PLimitBox As TextBox
+    Friend WithEvents TBALim1 As TextBox
+    Friend WithEvents TBZLim1 As TextBox
+    Friend WithEvents TBCorLim1 As TextBox
+    Friend WithEvents TBPLim1 As TextBox
     Friend WithEvents CBAstate1 As ComboBox
     Friend WithEvents CBZState1 As ComboBox
     Friend WithEvents CBCorState1 As ComboBox
@@ -46,7 +46,7 @@ Partial Class Form1
     Friend WithEvents BTStOsam As Button
     Friend WithEvents BTSTSeq As Button
     Friend WithEvents BTStStart As Button
-    Friend WithEvents ChooseButton As Button
+    Friend WithEvents BTSTCho As Button
     Friend WithEvents TB1Voltpeak As TextBox
     Friend WithEvents TB1Testpeak As TextBox
     Friend WithEvents Label23 As Label

@@ -340,6 +340,7 @@ Partial Public Class Form1
             SP1.Open()
             ' The port setting is saved only after Open succeeded. On failure the message is shown
             ' and the port stays closed.
+            Communication.ComPort = TSCPorts.Text
             Inidatei.WertSchreiben("COM", "COMPORT", Communication.ComPort)
             Geaetabfragen()
         Catch ex As Exception

@@ -371,7 +371,7 @@ Partial Public Class Form1
         End If
     End Sub
 
-    Private Sub BTEXt1_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles BTEXt1.Click
+    Private Sub BTEXt1_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles BTEXt1.Click, BTEXt2.Click, BTEXt4.Click, BTEXt8.Click
         If sender.text = "MAX" Then
             Schreiben("WADJ:EXT MAX")
         Else
@@ -382,7 +382,7 @@ Partial Public Class Form1
 
     End Sub
 
-    Private Sub BTMovel_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles BTMovel.Click
+    Private Sub BTMovel_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles BTMovel.Click, BTMover.Click
         Schreiben("WADJ:MOVE " & sender.text)
     End Sub
 

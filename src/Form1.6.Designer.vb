@@ -35,15 +35,15 @@ Partial Class Form1
     Friend WithEvents CBAstate2 As System.Windows.Forms.ComboBox
     Friend WithEvents CBAstate3 As System.Windows.Forms.ComboBox
     Friend WithEvents CBAstate4 As System.Windows.Forms.ComboBox
-    Friend WithEvents AxisLimitBox2 As System.Windows.Forms.TextBox
-    Friend WithEvents AxisLimitBox3 As System.Windows.Forms.TextBox
-    Friend WithEvents AxisLimitBox4 As System.Windows.Forms.TextBox
+    Friend WithEvents TBALim2 As System.Windows.Forms.TextBox
+    Friend WithEvents TBALim3 As System.Windows.Forms.TextBox
+    Friend WithEvents TBALim4 As System.Windows.Forms.TextBox
     Friend WithEvents CBZState2 As System.Windows.Forms.ComboBox
     Friend WithEvents CBZState3 As System.Windows.Forms.ComboBox
     Friend WithEvents CBZState4 As System.Windows.Forms.ComboBox
-    Friend WithEvents ZoneLimitBox2 As System.Windows.Forms.TextBox
-    Friend WithEvents ZoneLimitBox3 As System.Windows.Forms.TextBox
-    Friend WithEvents ZoneLimitBox4 As System.Windows.Forms.TextBox
+    Friend WithEvents TBZLim2 As System.Windows.Forms.TextBox
+    Friend WithEvents TBZLim3 As System.Windows.Forms.TextBox
+    Friend WithEvents TBZLim4 As System.Windows.Forms.TextBox
     Friend WithEvents CBCorState2 As System.Windows.Forms.ComboBox
     Friend WithEvents CBCorState3 As System.Windows.Forms.ComboBox
     Friend WithEvents CBCorState4 As System.Windows.Forms.ComboBox

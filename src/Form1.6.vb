@@ -327,7 +327,7 @@ Partial Public Class Form1
         Devices(0).Trigger = sender.text
     End Sub
 
-    Private Sub CBMSVadj_SelectedIndexChanged(sender As Object, e As EventArgs) Handles CBSVadj1.SelectedIndexChanged
+    Private Sub CBMSVadj_SelectedIndexChanged(sender As Object, e As EventArgs) Handles SVadjComboBox.SelectedIndexChanged
         If Geladen = False Then Exit Sub
         If Ändern = False Then Exit Sub
         Schreiben("IVOLT:VADJ " & sender.text)
@@ -369,7 +369,7 @@ Partial Public Class Form1
     End Sub
 
 
-    Private Sub CBMSBDVT_SelectedIndexChanged(sender As Object, e As EventArgs) Handles CBMSBDVT1.SelectedIndexChanged, CBMSBDVT2.SelectedIndexChanged, CBMSBDVT3.SelectedIndexChanged, CBMSBDVT4.SelectedIndexChanged
+    Private Sub CBMSBDVT_SelectedIndexChanged(sender As Object, e As EventArgs) Handles MsBdvtComboBox.SelectedIndexChanged, BdvtSelectCombo2.SelectedIndexChanged, BdvtSelectCombo3.SelectedIndexChanged, BdvtSelectCombo4.SelectedIndexChanged
 
     End Sub
 

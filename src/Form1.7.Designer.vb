@@ -3,13 +3,13 @@ Partial Class Form1
 
     Friend WithEvents TBIMP2 As System.Windows.Forms.TextBox
     Friend WithEvents TBIMP3 As System.Windows.Forms.TextBox
-    Friend WithEvents ImpedanceBox4 As System.Windows.Forms.TextBox
+    Friend WithEvents TBImp4 As System.Windows.Forms.TextBox
     Friend WithEvents CBSamp2 As System.Windows.Forms.ComboBox
     Friend WithEvents CBSamp3 As System.Windows.Forms.ComboBox
     Friend WithEvents CBSamp4 As System.Windows.Forms.ComboBox
-    Friend WithEvents TargetImpedanceBox2 As System.Windows.Forms.TextBox
-    Friend WithEvents TargetImpedanceBox3 As System.Windows.Forms.TextBox
-    Friend WithEvents TargetImpedanceBox4 As System.Windows.Forms.TextBox
+    Friend WithEvents TBTImp2 As System.Windows.Forms.TextBox
+    Friend WithEvents TBTImp3 As System.Windows.Forms.TextBox
+    Friend WithEvents TBTImp4 As System.Windows.Forms.TextBox
     Friend WithEvents BdvtSelectCombo2 As System.Windows.Forms.ComboBox
     Friend WithEvents BdvtSelectCombo3 As System.Windows.Forms.ComboBox
     Friend WithEvents BdvtSelectCombo4 As System.Windows.Forms.ComboBox
@@ -24,9 +24,9 @@ Partial Class Form1
     Friend WithEvents TBCorEnde3 As System.Windows.Forms.TextBox
     Friend WithEvents TBCorEnde4 As System.Windows.Forms.TextBox
     Friend WithEvents Label95 As System.Windows.Forms.Label
-    Friend WithEvents MsEndImpedanceBox2 As System.Windows.Forms.TextBox
-    Friend WithEvents MsEndImpedanceBox3 As System.Windows.Forms.TextBox
-    Friend WithEvents MsEndImpedanceBox4 As System.Windows.Forms.TextBox
+    Friend WithEvents TBMSEImp2 As System.Windows.Forms.TextBox
+    Friend WithEvents TBMSEImp3 As System.Windows.Forms.TextBox
+    Friend WithEvents TBMSEImp4 As System.Windows.Forms.TextBox
     Friend WithEvents TBSEnd2 As System.Windows.Forms.TextBox
     Friend WithEvents TBSEnd3 As System.Windows.Forms.TextBox
     Friend WithEvents TBSEnd4 As System.Windows.Forms.TextBox
@@ -37,15 +37,15 @@ Partial Class Form1
     Friend WithEvents Label104 As System.Windows.Forms.Label
     Friend WithEvents Label105 As System.Windows.Forms.Label
     Friend WithEvents Label106 As System.Windows.Forms.Label
-    Friend WithEvents CorrectionLimitBox2 As System.Windows.Forms.TextBox
-    Friend WithEvents CorrectionLimitBox3 As System.Windows.Forms.TextBox
-    Friend WithEvents CorrectionLimitBox4 As System.Windows.Forms.TextBox
+    Friend WithEvents TBCorLim2 As System.Windows.Forms.TextBox
+    Friend WithEvents TBCorLim3 As System.Windows.Forms.TextBox
+    Friend WithEvents TBCorLim4 As System.Windows.Forms.TextBox
     Friend WithEvents CBPState2 As System.Windows.Forms.ComboBox
     Friend WithEvents CBPState3 As System.Windows.Forms.ComboBox
     Friend WithEvents CBPState4 As System.Windows.Forms.ComboBox
-    Friend WithEvents PowerLimitBox2 As System.Windows.Forms.TextBox
-    Friend WithEvents PowerLimitBox3 As System.Windows.Forms.TextBox
-    Friend WithEvents PowerLimitBox4 As System.Windows.Forms.TextBox
+    Friend WithEvents TBPLim2 As System.Windows.Forms.TextBox
+    Friend WithEvents TBPLim3 As System.Windows.Forms.TextBox
+    Friend WithEvents TBPLim4 As System.Windows.Forms.TextBox
     Friend WithEvents Label107 As System.Windows.Forms.Label
     Friend WithEvents Label108 As System.Windows.Forms.Label
     Friend WithEvents Label109 As System.Windows.Forms.Label

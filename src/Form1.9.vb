@@ -59,30 +59,30 @@ Partial Public Class Form1
         ' 1 to 4 writes only the general lines above, with no limit row and no column row.
         Select Case MLMSerie.General.MaxCoil
             Case 1
-                Schreib = Schreib & "Grenzwert;;;" & ALimitBox.Text & "%;" & ZLimitBox.Text & "%;" & CorLimitBox.Text & ";" & PLimitBox.Text & "%" & vbCrLf
+                Schreib = Schreib & "Grenzwert;;;" & TBALim1.Text & "%;" & TBZLim1.Text & "%;" & TBCorLim1.Text & ";" & TBPLim1.Text & "%" & vbCrLf
                 Schreib = Schreib & "Zeit;Lnr;SerNo;Pass/Fail1;Area1;Zone_D1;Corona1;Phase_D1" & vbCrLf
             Case 2
                 ' The three empty leading cells shift each "GrenzwertN" label under Pass/FailN, so
                 ' its four limits land under AreaN, Zone_DN, CoronaN and Phase_DN. Area, zone and
                 ' phase limits get a "%" suffix; the corona limit does not.
-                Schreib = Schreib & ";;;Grenzwert1;" & ALimitBox.Text & "%;" & ZLimitBox.Text & "%;" & CorLimitBox.Text & ";" & PLimitBox.Text & "%;"
-                Schreib = Schreib & "Grenzwert2;" & AxisLimitBox2.Text & "%;" & ZoneLimitBox2.Text & "%;" & CorrectionLimitBox2.Text & ";" & PowerLimitBox2.Text & "%;" & vbCrLf
+                Schreib = Schreib & ";;;Grenzwert1;" & TBALim1.Text & "%;" & TBZLim1.Text & "%;" & TBCorLim1.Text & ";" & TBPLim1.Text & "%;"
+                Schreib = Schreib & "Grenzwert2;" & TBALim2.Text & "%;" & TBZLim2.Text & "%;" & TBCorLim2.Text & ";" & TBPLim2.Text & "%;" & vbCrLf
                 Schreib = Schreib & "Zeit;Lnr;SerNo;Pass/Fail1;Area1;Zone_D1;Corona1;Phase_D1;"
                 Schreib = Schreib & "Pass/Fail2;Area2;Zone_D2;Corona2;Phase_D2" & vbCrLf
 
             Case 3
-                Schreib = Schreib & ";;;Grenzwert1;" & ALimitBox.Text & "%;" & ZLimitBox.Text & "%;" & CorLimitBox.Text & ";" & PLimitBox.Text & "%;"
-                Schreib = Schreib & "Grenzwert2;" & AxisLimitBox2.Text & "%;" & ZoneLimitBox2.Text & "%;" & CorrectionLimitBox2.Text & ";" & PowerLimitBox2.Text & "%;"
-                Schreib = Schreib & "Grenzwert3;" & AxisLimitBox3.Text & "%;" & ZoneLimitBox3.Text & "%;" & CorrectionLimitBox3.Text & ";" & PowerLimitBox3.Text & "%" & vbCrLf
+                Schreib = Schreib & ";;;Grenzwert1;" & TBALim1.Text & "%;" & TBZLim1.Text & "%;" & TBCorLim1.Text & ";" & TBPLim1.Text & "%;"
+                Schreib = Schreib & "Grenzwert2;" & TBALim2.Text & "%;" & TBZLim2.Text & "%;" & TBCorLim2.Text & ";" & TBPLim2.Text & "%;"
+                Schreib = Schreib & "Grenzwert3;" & TBALim3.Text & "%;" & TBZLim3.Text & "%;" & TBCorLim3.Text & ";" & TBPLim3.Text & "%" & vbCrLf
                 Schreib = Schreib & "Zeit;Lnr;SerNo;Pass/Fail1;Area1;Zone_D1;Corona1;Phase_D1;"
                 Schreib = Schreib & "Pass/Fail2;Area2;Zone_D2;Corona2;Phase_D2;"
                 Schreib = Schreib & "Pass/Fail3;Area3;Zone_D3;Corona3;Phase_D3" & vbCrLf
 
             Case 4
-                Schreib = Schreib & ";;;Grenzwert1;" & ALimitBox.Text & "%;" & ZLimitBox.Text & "%;" & CorLimitBox.Text & ";" & PLimitBox.Text & "%;"
-                Schreib = Schreib & "Grenzwert2;" & AxisLimitBox2.Text & "%;" & ZoneLimitBox2.Text & "%;" & CorrectionLimitBox2.Text & ";" & PowerLimitBox2.Text & "%;"
-                Schreib = Schreib & "Grenzwert3;" & AxisLimitBox3.Text & "%;" & ZoneLimitBox3.Text & "%;" & CorrectionLimitBox3.Text & ";" & PowerLimitBox3.Text & "%;"
-                Schreib = Schreib & "Grenzwert4;" & AxisLimitBox4.Text & "%;" & ZoneLimitBox4.Text & "%;" & CorrectionLimitBox4.Text & ";" & PowerLimitBox4.Text & "%" & vbCrLf
+                Schreib = Schreib & ";;;Grenzwert1;" & TBALim1.Text & "%;" & TBZLim1.Text & "%;" & TBCorLim1.Text & ";" & TBPLim1.Text & "%;"
+                Schreib = Schreib & "Grenzwert2;" & TBALim2.Text & "%;" & TBZLim2.Text & "%;" & TBCorLim2.Text & ";" & TBPLim2.Text & "%;"
+                Schreib = Schreib & "Grenzwert3;" & TBALim3.Text & "%;" & TBZLim3.Text & "%;" & TBCorLim3.Text & ";" & TBPLim3.Text & "%;"
+                Schreib = Schreib & "Grenzwert4;" & TBALim4.Text & "%;" & TBZLim4.Text & "%;" & TBCorLim4.Text & ";" & TBPLim4.Text & "%" & vbCrLf
                 Schreib = Schreib & "Zeit;Lnr;SerNo;Pass/Fail1;Area;Zone_D1;Corona1;Phase_D1;"
                 Schreib = Schreib & "Pass/Fail2;Area2;Zone_D2;Corona2;Phase_D2;"
                 Schreib = Schreib & "Pass/Fail3;Area3;Zone_D3;Corona3;Phase_D3;"
@@ -103,15 +103,15 @@ Partial Public Class Form1
     End Sub
 
 
-    Private Sub TBALim1_TextChanged(sender As Object, e As EventArgs) Handles ALimitBox.TextChanged
+    Private Sub TBALim1_TextChanged(sender As Object, e As EventArgs) Handles TBALim1.TextChanged
 
     End Sub
 
-    Private Sub CBCorM1_SelectedIndexChanged(sender As Object, e As EventArgs) Handles CBCorM1.SelectedIndexChanged
+    Private Sub CBCorM1_SelectedIndexChanged(sender As Object, e As EventArgs) Handles CorridorModeCombo.SelectedIndexChanged
 
     End Sub
 
-    Private Sub TChart2_Click(sender As Object, e As EventArgs) Handles TCH0.Click
+    Private Sub TChart2_Click(sender As Object, e As EventArgs) Handles MainChart.Click
 
     End Sub
 
@@ -195,15 +195,15 @@ Partial Public Class Form1
         End If
     End Sub
 
-    Private Sub TBZLim1_TextChanged(sender As Object, e As EventArgs) Handles ZLimitBox.TextChanged
+    Private Sub TBZLim1_TextChanged(sender As Object, e As EventArgs) Handles TBZLim1.TextChanged
     End Sub
 
 
-    Private Sub TBZLim1_MouseDown(sender As Object, e As MouseEventArgs) Handles ZLimitBox.MouseDown
+    Private Sub TBZLim1_MouseDown(sender As Object, e As MouseEventArgs) Handles TBZLim1.MouseDown
 
     End Sub
 
-    Private Sub TBCorLim1_TextChanged(sender As Object, e As EventArgs) Handles CorLimitBox.TextChanged
+    Private Sub TBCorLim1_TextChanged(sender As Object, e As EventArgs) Handles TBCorLim1.TextChanged
     End Sub
 
     ''' <summary>

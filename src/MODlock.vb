@@ -11,6 +11,7 @@ Module modLock
         UserPostalcode
         UserCity
         UserOtherInfo
+        UserContact = UserAddress
         UserKey = 9
     End Enum
 
