@@ -15,6 +15,7 @@ Public Module Kind
             Case Else ' zurückgestellt: the last run lies after today
                 Daten = "InstallDate=" & Heute & vbLf & "LastRunDate=" & Date.Today.AddDays(2).ToString("yyyy-MM-dd")
         End Select
+        Console.OutputEncoding = Text.Encoding.UTF8
         Mitschrift = Sub(s) Console.WriteLine("Box: " & s)
         Antwort(Of DorleNex.FrmMain)(Sub(f)
                                          Console.WriteLine("Dialog: " & f.LBNumberofDays.Text & " Tage, " & f.LBExpired.Text)

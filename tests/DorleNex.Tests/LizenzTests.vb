@@ -26,7 +26,7 @@ Public Class LizenzTests
     <InlineData("zurückgestellt", "Dialog: 0 Tage, ACHTUNG! Systemdatum wurde zurückgesetzt!", True)>
     Public Sub StartNachDemDatum(ByVal Fall As String, ByVal Dialog As String, ByVal Weiter As Boolean)
         Dim Aufruf As New Diagnostics.ProcessStartInfo("mono", """" & GetType(Kind).Assembly.Location & """ " & Fall) With {
-            .UseShellExecute = False, .RedirectStandardOutput = True}
+            .UseShellExecute = False, .RedirectStandardOutput = True, .StandardOutputEncoding = Text.Encoding.UTF8}
         Dim Ausgabe As String
         Using Prozess = Diagnostics.Process.Start(Aufruf)
             Ausgabe = Prozess.StandardOutput.ReadToEnd()

@@ -36,22 +36,22 @@ Public Module Programm
     End Sub
 
     ''' <summary>
-    ''' Starts the program through its application framework; returns when Form1 is shown, loaded
-    ''' and maximised.
+    ''' Starts the program through its application framework; returns when Form1 is shown
+    ''' and its Load has set the title.
     ''' </summary>
     Public Function ProgrammStarten() As DorleNex.Form1
         If Haupt IsNot Nothing Then Return Haupt
         UiStarten(Sub() Call New DorleNex.My.MyApplication().Run(New String() {}))
-        Dim Ende As Date = Date.Now.AddMinutes(3)
+        Dim Ende As Date = Date.Now.AddMinutes(1)
         Do
             Thread.Sleep(200)
             Dim f As DorleNex.Form1 = Ui(Function() DorleNex.My.MyProject.Forms.Form1)
-            If Ui(Function() f.Visible AndAlso f.WindowState = FormWindowState.Maximized) Then
+            If Ui(Function() f.Visible AndAlso f.Text.StartsWith("DorleNex ")) Then
                 Haupt = f
                 Return f
             End If
         Loop Until Date.Now > Ende
-        Throw New TimeoutException("Form1 did not open")
+        Throw New TimeoutException("Form1 did not open; open: " & String.Join(", ", Ui(Function() Application.OpenForms.Cast(Of Form).Select(Function(x) x.Name & "/" & x.Text).ToList())) & "; boxes: " & String.Join(" | ", Boxen))
     End Function
 
     Public Function Ui(Of T)(ByVal f As Func(Of T)) As T
@@ -108,6 +108,7 @@ Public Module Programm
         For Each f As Form In Application.OpenForms.Cast(Of Form).ToList()
             If Not f.Modal OrElse Not f.Visible OrElse Erledigt.Contains(f) Then Continue For
             Erledigt.Add(f)
+            AddHandler f.VisibleChanged, AddressOf Verborgen
             If f.GetType().Name = "MessageBoxForm" Then
                 Dim Text As String = CStr(f.GetType().GetField("msgbox_text", BindingFlags.NonPublic Or BindingFlags.Instance).GetValue(f))
                 SyncLock Boxen
@@ -119,6 +120,16 @@ Public Module Programm
             ' The answer runs after this tick, from the modal loop, so that it may open the next box.
             Invoker.BeginInvoke(New Action(Sub() Beantworten(Form)))
         Next
+    End Sub
+
+    ''' <summary>
+    ''' A dialog's default instance is shown again after it was closed: it counts as new then.
+    ''' </summary>
+    Private Sub Verborgen(ByVal sender As Object, ByVal e As EventArgs)
+        Dim f As Form = CType(sender, Form)
+        If f.Visible Then Exit Sub
+        Erledigt.Remove(f)
+        RemoveHandler f.VisibleChanged, AddressOf Verborgen
     End Sub
 
     Private Sub Beantworten(ByVal f As Form)

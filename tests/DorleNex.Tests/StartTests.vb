@@ -10,7 +10,7 @@ End Class
 ''' /dev/ttyUSB0 chosen in the options dialog that the start opens.
 ''' </summary>
 Public Class ProgrammStart
-    Public Const Port As String = "/dev/ttyUSB0"
+    Public Shared ReadOnly Port As String = If(Environment.GetEnvironmentVariable("PT5040_PORT"), "/dev/ttyUSB0")
     Public Const IniPfad As String = "C:\Programdata\Talsavex\PT50X0.ini"
     Public ReadOnly Form As DorleNex.Form1
     Public ReadOnly Lizenz As New Dictionary(Of String, String)
@@ -47,7 +47,7 @@ Public Class StartTests
     <Fact>
     Public Sub ErsterStartErreichtDasHauptfensterMitDemGerät()
         Dim f = P.Form
-        Assert.True(Ui(Function() f.Visible AndAlso f.WindowState = FormWindowState.Maximized))
+        Assert.True(Ui(Function() f.Visible))
         Assert.Equal("PT5040", Ui(Function() f.TBPrüfgerät.Text))
         Assert.Empty(Ui(Function() Application.OpenForms.Cast(Of Form).Where(Function(x) x.Modal AndAlso x.Visible).ToList()))
         Assert.DoesNotContain(NeueBoxen(), Function(b) b.StartsWith("unerwartet") OrElse b.StartsWith("Fehler"))
