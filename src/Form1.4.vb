@@ -316,6 +316,8 @@ Partial Public Class Form1
 
     Private Sub TSCPorts_TextChanged(sender As Object, e As EventArgs) Handles TSCPorts.TextChanged
         Dim Par As IO.Ports.Parity
+        ' Mono raises TextChanged once more before the combo holds the new text; that one is empty.
+        If TSCPorts.Text = "" Then Exit Sub
         ' PortName cannot be changed while the port is open, so the port is closed first.
         SP1.Close()
         SP1.PortName = TSCPorts.Text
