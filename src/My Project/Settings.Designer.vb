@@ -25,7 +25,7 @@ Namespace My
 
         <Global.System.Configuration.UserScopedSettingAttribute(),
          Global.System.Diagnostics.DebuggerNonUserCodeAttribute(),
-         Global.System.Configuration.DefaultSettingValueAttribute("False")>
+         Global.System.Configuration.DefaultSettingValueAttribute("True")>
         Public Property Commandlist() As Boolean
             Get
                 Return CType(Me("Commandlist"), Boolean)
