@@ -318,11 +318,11 @@ Partial Public Class Form1
 
         Select Case ComboBox1.SelectedIndex
             Case 0
-                For i = 0 To (StatusSeries02.Count - 1)
-                    Line1.Add(StatusSeries02.XValues(i), StatusSeries02.YValues(i))
+                For i = 0 To (StatusSeries01.Count - 1)
+                    Line1.Add(StatusSeries01.XValues(i), StatusSeries01.YValues(i))
                 Next
-                For i = 0 To TimeWave2.Count - 1
-                    Line2.Add(TimeWave2.XValues(i), TimeWave2.YValues(i))
+                For i = 0 To TimeWave1.Count - 1
+                    Line2.Add(TimeWave1.XValues(i), TimeWave1.YValues(i))
                 Next
             Case 1
                 For i = 0 To (StatusSeries02.Count - 1)
@@ -367,8 +367,7 @@ Partial Public Class Form1
                     ' l = 2.
                     Dim l As Integer = s.Length - 2
                     Dim nr As Integer
-                    ' With l of 1 or less no prompt appears and nr stays 0, so column 0 is used
-                    ' for both x and y.
+                    ' With l of 1 or less no prompt appears and nr stays 0, so column 1 is drawn.
                     If l > 1 Then
                         ' A non-numeric entry or cancel leaves the sub with both lines already
                         ' cleared and the peak boxes unchanged.
@@ -393,7 +392,7 @@ Partial Public Class Form1
                         s = gg(j).Split(";")
                         ' CType parses with the current culture's decimal separator.
                         i11 = CType(s(0), Single)
-                        i12 = CType(s(nr), Single)
+                        i12 = CType(s(nr + 1), Single)
                         Line1.Add(i11, i12)
                     Next
                 End If

@@ -190,7 +190,7 @@ Namespace Steema.TeeChart
             For Each c As ColorLine In mTools
                 teile.Add(c)
             Next
-            Using f As New Form(), auswahl As New ComboBox(), grid As New PropertyGrid()
+            Using f As New Form(), auswahl As New ComboBox(), grid As New PropertyGrid(), zu As New Button()
                 f.Text = "Editor"
                 f.Size = New Size(420, 520)
                 f.StartPosition = FormStartPosition.CenterParent
@@ -205,8 +205,13 @@ Namespace Steema.TeeChart
                 Next
                 grid.Dock = DockStyle.Fill
                 AddHandler auswahl.SelectedIndexChanged, Sub() grid.SelectedObject = teile(auswahl.SelectedIndex)
+                zu.Text = "Close"
+                zu.Dock = DockStyle.Bottom
+                zu.DialogResult = DialogResult.Cancel
+                f.CancelButton = zu
                 f.Controls.Add(grid)
                 f.Controls.Add(auswahl)
+                f.Controls.Add(zu)
                 auswahl.SelectedIndex = 0
                 f.ShowDialog(FindForm())
             End Using
