@@ -181,7 +181,8 @@ Namespace Steema.TeeChart
             MyBase.OnMouseUp(e)
         End Sub
 
-        ' A plain modal editor: a property grid for the chart, each series and each tool.
+        ' A plain modal editor: a property grid for the chart, each series and each tool, and a
+        ' Close button (also Escape).
         Public Sub ShowEditor()
             Dim teile As New List(Of Object) From {Me}
             For Each s As Line In mSeries
