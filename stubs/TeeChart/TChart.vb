@@ -181,7 +181,8 @@ Namespace Steema.TeeChart
             MyBase.OnMouseUp(e)
         End Sub
 
-        ' A plain modal editor: a property grid for the chart, each series and each tool.
+        ' A plain modal editor: a property grid for the chart, each series and each tool, and a
+        ' Close button (also Escape).
         Public Sub ShowEditor()
             Dim teile As New List(Of Object) From {Me}
             For Each s As Line In mSeries
@@ -190,7 +191,7 @@ Namespace Steema.TeeChart
             For Each c As ColorLine In mTools
                 teile.Add(c)
             Next
-            Using f As New Form(), auswahl As New ComboBox(), grid As New PropertyGrid()
+            Using f As New Form(), auswahl As New ComboBox(), grid As New PropertyGrid(), zu As New Button()
                 f.Text = "Editor"
                 f.Size = New Size(420, 520)
                 f.StartPosition = FormStartPosition.CenterParent
@@ -205,8 +206,13 @@ Namespace Steema.TeeChart
                 Next
                 grid.Dock = DockStyle.Fill
                 AddHandler auswahl.SelectedIndexChanged, Sub() grid.SelectedObject = teile(auswahl.SelectedIndex)
+                zu.Text = "Close"
+                zu.Dock = DockStyle.Bottom
+                zu.DialogResult = DialogResult.Cancel
+                f.CancelButton = zu
                 f.Controls.Add(grid)
                 f.Controls.Add(auswahl)
+                f.Controls.Add(zu)
                 auswahl.SelectedIndex = 0
                 f.ShowDialog(FindForm())
             End Using
