@@ -518,7 +518,7 @@ Partial Public Class Form1
                     Threading.Thread.Sleep(500)
                     AlleFragen()
 
-                    Select Case Devices(0).Wtype
+                    Select Case DeviceLink.Coiltyp(Devices(0).Wtype)
 
                         Case "1Coil"
                             CBCoityp.Text = "One Coil"
@@ -527,7 +527,7 @@ Partial Public Class Form1
                             CBCoityp.Text = "Two Coil"
 
                         Case "3Coil"
-                            CBCoityp.Text = "Tree Coil"
+                            CBCoityp.Text = "Three Coil"
                         Case "4Coil"
                             CBCoityp.Text = "Four Coil"
                         Case "3P3W"

@@ -212,9 +212,9 @@ Partial Public Class Form1
     ''' </summary>
     Private Sub TSAnleitung_Click(sender As Object, e As EventArgs) Handles TSAnleitung.Click
         Dim Pfad As String = Application.StartupPath
-        Dim Adresse As String = Pfad & "\Bedienungsanleitung.pdf"
+        Dim Adresse As String = IO.Path.Combine(Pfad, "Bedienungsanleitung.pdf") ' Mono: "\" is no path separator there
         If My.Computer.FileSystem.FileExists(Adresse) Then
-            Process.Start(Adresse)
+            Process.Start("xdg-open", """" & Adresse & """") ' Mono 6.8 hands no document to xdg-open itself
         End If
     End Sub
 
