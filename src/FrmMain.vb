@@ -164,7 +164,7 @@ Public Class FrmMain
     End Sub
 
     Private Sub lblURL_LinkClicked(ByVal eventSender As System.Object, ByVal eventArgs As System.Windows.Forms.LinkLabelLinkClickedEventArgs) Handles lblURL.LinkClicked
-        Process.Start(lblURL.Text)
+        Process.Start("xdg-open", lblURL.Text) ' Mono 6.8 hands no URL to xdg-open itself
     End Sub
 
 End Class

@@ -23,27 +23,13 @@ Public Class HauptfensterTests
     ''' </summary>
     <Fact>
     Public Sub AnleitungÖffnetDiePdfNebenDemProgramm()
-        Dim Ordner As String = IO.Directory.CreateDirectory(IO.Path.Combine(IO.Path.GetTempPath(), "dorlenex-xdg")).FullName
-        Dim Skript As String = IO.Path.Combine(Ordner, "xdg-open"), Geöffnet As String = IO.Path.Combine(Ordner, "geöffnet")
-        IO.File.WriteAllText(Skript, "#!/bin/sh" & vbLf & "echo ""$1"" >> """ & Geöffnet & """" & vbLf)
-        Diagnostics.Process.Start("chmod", "755 """ & Skript & """").WaitForExit()
-        IO.File.Delete(Geöffnet)
         Dim Pdf As String = IO.Path.Combine(Application.StartupPath, "Bedienungsanleitung.pdf")
-        Dim Pfad As String = Environment.GetEnvironmentVariable("PATH")
         Try
-            Environment.SetEnvironmentVariable("PATH", Ordner & ":" & Pfad)
             IO.File.Delete(Pdf)
-            Ui(Sub() P.Form.TSAnleitung.PerformClick())
+            Assert.Empty(Geöffnet(Sub() Ui(Sub() P.Form.TSAnleitung.PerformClick())))
             IO.File.WriteAllText(Pdf, "%PDF-1.4")
-            Ui(Sub() P.Form.TSAnleitung.PerformClick())
-            Dim Ende As Date = Date.Now.AddSeconds(3)
-            Do Until IO.File.Exists(Geöffnet) OrElse Date.Now > Ende
-                Threading.Thread.Sleep(50)
-            Loop
-            Threading.Thread.Sleep(200)
-            Assert.Equal({Pdf}, IO.File.ReadAllLines(Geöffnet))
+            Assert.Equal({Pdf}, Geöffnet(Sub() Ui(Sub() P.Form.TSAnleitung.PerformClick())))
         Finally
-            Environment.SetEnvironmentVariable("PATH", Pfad)
             IO.File.Delete(Pdf)
         End Try
     End Sub

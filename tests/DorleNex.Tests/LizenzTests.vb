@@ -14,6 +14,11 @@ Public Class LizenzTests
         Assert.Equal(DorleNex.My.Resources.ResEngl.Prognot, P.Lizenz("LBRegistered"))
         Assert.Equal(DorleNex.My.Resources.ResEngl.Testnotab, P.Lizenz("LBExpired"))
         Assert.Matches("^[A-Z]+-[A-Z]+$", P.Lizenz("TBIDCode"))
+        Antwort(Of DorleNex.FrmMain)(Sub(f)
+                                         Ereignis(f.lblURL, "LinkClicked", New LinkLabelLinkClickedEventArgs(f.lblURL.Links(0)))
+                                         f.cmdExpired.PerformClick()
+                                     End Sub)
+        Assert.Equal({"https://example.com"}, Geöffnet(Sub() Ui(Sub() Call New DorleNex.FrmMain() With {.oLock = DorleNex.Olock}.ShowDialog())))
     End Sub
 
     ''' <summary>

@@ -188,6 +188,30 @@ Public Module Programm
         End Try
     End Sub
 
+    ''' <summary>
+    ''' Runs an action with a recording xdg-open first on PATH and returns what it was asked to open.
+    ''' </summary>
+    Public Function Geöffnet(ByVal Tun As Action) As String()
+        Dim Ordner As String = IO.Directory.CreateDirectory(IO.Path.Combine(IO.Path.GetTempPath(), "dorlenex-xdg")).FullName
+        Dim Skript As String = IO.Path.Combine(Ordner, "xdg-open"), Liste As String = IO.Path.Combine(Ordner, "geöffnet")
+        IO.File.WriteAllText(Skript, "#!/bin/sh" & vbLf & "echo ""$1"" >> """ & Liste & """" & vbLf)
+        Diagnostics.Process.Start("chmod", "755 """ & Skript & """").WaitForExit()
+        IO.File.Delete(Liste)
+        Dim Pfad As String = Environment.GetEnvironmentVariable("PATH")
+        Try
+            Environment.SetEnvironmentVariable("PATH", Ordner & ":" & Pfad)
+            Tun()
+            Dim Ende As Date = Date.Now.AddSeconds(3)
+            Do Until IO.File.Exists(Liste) OrElse Date.Now > Ende
+                Thread.Sleep(50)
+            Loop
+            Thread.Sleep(200)
+            Return If(IO.File.Exists(Liste), IO.File.ReadAllLines(Liste), New String() {})
+        Finally
+            Environment.SetEnvironmentVariable("PATH", Pfad)
+        End Try
+    End Function
+
     Public Sub Enter(ByVal c As Control)
         Ereignis(c, "KeyDown", New KeyEventArgs(Keys.Enter))
     End Sub
