@@ -41,7 +41,7 @@ Partial Public Class Form1
         Communication.Parity = Inidatei.WertLesen("COM", "Parity", "NONE", 10)
         Communication.Abschluss = Inidatei.WertLesen("COM", "Anschluss", "RS 232 / USBCDC", 20)
         Communication.Port = CInt(Inidatei.WertLesen("LAN", "Port", "32", 10))
-        Communication.TCPIP = Inidatei.WertLesen("LAN", "TCPIP", "192.168.178.49", 10)
+        Communication.TCPIP = Inidatei.WertLesen("LAN", "TCPIP", "192.168.178.49", 20)
 
         SP1 = New IO.Ports.SerialPort
         ' The match is case-sensitive. Only an "Anschluss" value containing "TCP" selects the
