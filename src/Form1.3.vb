@@ -448,7 +448,7 @@ Partial Public Class Form1
                 pp &= TB4Area.Text & ";" & TB4Zone.Text & ";" & TB4Corona.Text & ";" & TB4Phase.Text & ";"
             End If
             pp &= vbCrLf
-            My.Computer.FileSystem.WriteAllText(General.Fmessreihe, pp, True)
+            My.Computer.FileSystem.WriteAllText(TSSFile.Text, pp, True)
         End If
         Cursor = Cursors.Default
     End Sub

@@ -41,9 +41,9 @@ Partial Public Class Form1
                 SWaveAnzeigen(ts, tm, i)
                 Me.Refresh()
             Case "Fail"
-                ' Fetches only when the current coil's last result was a fail. It reuses the
-                ' stored Peak and does not query a new one.
-                If Devices(General.Coil).Pass = False Then
+                ' Fetches only when coil i's last result was a fail. It reuses the stored Peak
+                ' and does not query a new one.
+                If Devices(i).Pass = False Then
                     Schreiben("FETC:TWAVE?")
                     WertEmpfangen = DateTime.Now.AddSeconds(8)
                     Do Until SP1.BytesToRead = Wert
@@ -60,8 +60,8 @@ Partial Public Class Form1
                     Me.Refresh()
 
                 End If
-            Case "PASS"
-                If Devices(General.Coil).Pass = True Then
+            Case "Pass"
+                If Devices(i).Pass = True Then
                     Schreiben("FETC:TWAVE?")
                     WertEmpfangen = DateTime.Now.AddSeconds(8)
                     Do Until SP1.BytesToRead = Wert
@@ -358,24 +358,24 @@ Partial Public Class Form1
         Dim JI As Boolean
         Me.Cursor = Cursors.WaitCursor
         If SP1.IsOpen = True Then
-            StatusSeries02.Clear()
+            StatusSeries01.Clear()
             StatusSeries02.Clear()
             StatusSeries03.Clear()
             StatusSeries04.Clear()
 
-            ' Index 0 tests a single coil. Any other index tests MaxCoil - 1 coils, with
-            ' General.Coil running from 2 upward.
+            ' Index 0 fetches the standard of coil 1 only. Any other index fetches coils 1 to
+            ' MaxCoil.
             Select Case CBStdMode.SelectedIndex
                 Case 0
                     Scoil = 1
                 Case Else
-                    Scoil = General.MaxCoil - 1
+                    Scoil = General.MaxCoil
             End Select
             For J As Integer = 1 To Scoil
-                General.Coil = J + 1
+                General.Coil = J
 
 
-                CBCurcoil1.SelectedIndex = J
+                CBCurcoil1.SelectedIndex = J - 1
                 Schreiben("MWIN:CWIN " & CBCurcoil1.Items(General.Coil - 1))
                 Threading.Thread.Sleep(300)
 
@@ -407,15 +407,15 @@ Partial Public Class Form1
                             ' When no factor exists yet, Volt / 10 is used. For example, 1000 V
                             ' gives 100.
                             If Devices(1).fak = 0 Then Devices(1).fak = Devices(1).Volt / 10
-                            VoltPeak = SWaveAusw(BTY, J + 5)
-                            SWaveAnzeigen(MainChart, StatusSeries02, 5)
+                            VoltPeak = SWaveAusw(BTY, J + 4)
+                            SWaveAnzeigen(MainChart, StatusSeries01, 5)
                             Devices(J).fak = Devices(J).Peak / Devices(J).MaxVolt
 
                             TB1Voltpeak.Text = (VoltPeak * Devices(1).fak).ToString("###0.0")
 
                         Case 2
                             If Devices(2).fak = 0 Then Devices(2).fak = Devices(2).Volt / 10
-                            VoltPeak = SWaveAusw(BTY, J + 5)
+                            VoltPeak = SWaveAusw(BTY, J + 4)
                             SWaveAnzeigen(Chart1, StatusSeries02, 6)
                             TB2Voltpeak.Text = (VoltPeak * Devices(2).fak).ToString("###0.0")
 
@@ -429,7 +429,7 @@ Partial Public Class Form1
                             If Devices(4).fak = 0 Then Devices(4).fak = Devices(4).Volt / 10
                             VoltPeak = SWaveAusw(BTY, 8)
                             SWaveAnzeigen(Chart3, StatusSeries04, 8)
-                            TB4Testpeak.Text = (VoltPeak * Devices(4).fak).ToString("###0.0")
+                            TB4VoltPeak.Text = (VoltPeak * Devices(4).fak).ToString("###0.0")
 
                     End Select
                     Me.Refresh()

@@ -409,7 +409,7 @@ Partial Public Class Form1
         If Antwort.Length = 2 Then
             Exit Sub
         End If
-        Dim wert As Single
+        Dim wert As Single = SWaveAusw(Antwort.ToCharArray(), General.Coil)
         TBPTest.Text = wert
 
     End Sub
@@ -420,7 +420,7 @@ Partial Public Class Form1
         If Antwort.Length = 2 Then
             Exit Sub
         End If
-        Dim wert As Single
+        Dim wert As Single = SWaveAusw(Antwort.ToCharArray(), General.Coil + 4)
         TBPstan.Text = wert
 
     End Sub

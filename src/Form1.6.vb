@@ -34,9 +34,10 @@ Partial Public Class Form1
         TBEHsam.Text = Devices(General.Coil).EHSRate
 
 
-        ' The product is scaled into the first unit band it exceeds. For example, Zeit_MW = 1e-7
-        ' gives 6.5e-4, which falls in the µs band and shows 650.00 µs.
-        Dim time As Double = Devices(General.Coil).Zeit_MW * 6500
+        ' Zeit_MW is in microseconds; the product in seconds is scaled into the first unit band it
+        ' exceeds. For example, Zeit_MW = 0.1 gives 6.5e-4, which falls in the µs band and shows
+        ' 650.00 µs.
+        Dim time As Double = Devices(General.Coil).Zeit_MW * 6500 / 1000000
         ' Case Is tests run top to bottom and the first match wins, so the thresholds must stay in
         ' descending order.
         Select Case time
@@ -185,9 +186,7 @@ Partial Public Class Form1
                 A = A & vbCrLf
                 A = A & "Time [µs];standard wave; test wave 1;test wave 2;test wave 3" & vbCrLf
                 For i = 0 To 6500
-                    ' Three- and four-coil exports take time from StatusSeries02. One- and
-                    ' two-coil exports take it from TimeWave1.
-                    w = StatusSeries02.XValues(i)
+                    w = TimeWave1.XValues(i)
                     If StatusSeries01.YValues.Count > 0 Then nw(1) = StatusSeries01.YValues(i)
                     vw(1) = TimeWave1.YValues(i)
                     vw(2) = TimeWave2.YValues(i)
@@ -198,7 +197,7 @@ Partial Public Class Form1
                 A = A & "Pass/Fail; " & Devices(1).Pass & ";" & Devices(2).Pass & ";" & Devices(3).Pass & ";" & Devices(4).Pass & vbCrLf
                 A = A & "Time [µs];standard wave; test wave 1;test wave 2;test wave 3;test wave 4" & vbCrLf
                 For i = 0 To 6500
-                    w = StatusSeries02.XValues(i)
+                    w = TimeWave1.XValues(i)
                     If StatusSeries01.YValues.Count > 0 Then nw(1) = StatusSeries01.YValues(i)
                     vw(1) = TimeWave1.YValues(i)
                     vw(2) = TimeWave2.YValues(i)

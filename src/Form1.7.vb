@@ -243,9 +243,8 @@ Partial Public Class Form1
 
         Threading.Thread.Sleep(500)
 
-        ' The coil number and SRate are appended with no separator. Coil 2 gives "SRATE:RATE2"
-        ' followed by the rate.
-        Schreiben("SRATE:RATE" & General.Coil & Devices(General.Coil).SRate)
+        ' Coil 2 at 10 MSa/s gives "SRATE:RATE2 10000000".
+        Schreiben("SRATE:RATE" & General.Coil & " " & Devices(General.Coil).SRate)
         Schreiben("SWAVE:TRIG")
 
 
@@ -305,8 +304,8 @@ Partial Public Class Form1
 
         Devices(General.Coil).Volt = IVolt(General.Coil)
 
-        ' The sample rate suffix selects the scale. For "2.5kSa/s" this gives 1/2.5*1000 = 400,
-        ' then 0.0004 after the division below.
+        ' The sample rate suffix selects the scale, in microseconds per sample as SampleRate sets
+        ' it. For "2.5kSa/s" this gives 1/2.5*1000 = 400, for "10MSa/s" 1/10 = 0.1.
         rr = SampleRate(General.Coil)
 
         rr = rr.Replace("Sa/s", "")
@@ -314,12 +313,10 @@ Partial Public Class Form1
         If rr.Contains("k") Then
             Devices(General.Coil).Zeit_MW = 1 / CDbl(rr.Replace("k", "")) * 1000
         ElseIf rr.Contains("M") Then
-            Devices(General.Coil).Zeit_MW = 1 / CDbl(rr.Replace("M", "")) * 1000000
+            Devices(General.Coil).Zeit_MW = 1 / CDbl(rr.Replace("M", ""))
         Else
             Devices(General.Coil).Zeit_MW = 1 / CDbl(rr)
         End If
-
-        Devices(General.Coil).Zeit_MW = Devices(General.Coil).Zeit_MW / 1000000.0
 
         ' Read 1 Points of measured value
         SP1.Write("Fetch:Peak? " & Chr(10))

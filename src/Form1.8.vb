@@ -241,7 +241,7 @@ Partial Public Class Form1
         If Not (DeviceLink.SP1.IsOpen) Then
             Exit Sub
         End If
-        TimeWave2.Clear()
+        TimeWave1.Clear()
         TimeWave2.Clear()
         TimeWave3.Clear()
         TimeWave4.Clear()
@@ -281,22 +281,22 @@ Partial Public Class Form1
 
                 Case 0
                     ua = SWaveAusw(w, 1)
-                    SWaveAnzeigen(MainChart, StatusSeries02, 1)
+                    SWaveAnzeigen(MainChart, TimeWave1, 1)
 
                     TB1Testpeak.text = ua.ToString("###0.0")
                 Case 1
                     ua = SWaveAusw(w, 2)
-                    SWaveAnzeigen(Chart1, StatusSeries02, 2)
+                    SWaveAnzeigen(Chart1, TimeWave2, 2)
 
                     TB2Testpeak.text = ua.ToString("###0.0")
                 Case 2
                     ua = SWaveAusw(w, 3)
-                    SWaveAnzeigen(Chart2, StatusSeries03, 3)
+                    SWaveAnzeigen(Chart2, TimeWave3, 3)
 
                     TB3Testpeak.text = ua.ToString("###0.0")
                 Case 3
                     ua = SWaveAusw(w, 4)
-                    SWaveAnzeigen(Chart3, StatusSeries04, 4)
+                    SWaveAnzeigen(Chart3, TimeWave4, 4)
 
                     TB4Testpeak.text = ua.ToString("###0.0")
             End Select
@@ -449,10 +449,10 @@ Partial Public Class Form1
         ' the chart and voltage box.
         Select Case sender.name
             Case "TSMTW1"
-                TimeWave2.Clear()
+                TimeWave1.Clear()
                 General.Coil = 1
                 s = "FETC:TWAVE?"
-                ch = TimeWave2
+                ch = TimeWave1
                 i = 1
 
             Case "TSMTW2"
@@ -474,10 +474,10 @@ Partial Public Class Form1
                 ch = TimeWave4
                 i = 4
             Case "TSMSTW1"
-                StatusSeries02.Clear()
+                StatusSeries01.Clear()
                 General.Coil = 1
                 s = "FETC:SWAVE?"
-                ch = StatusSeries02
+                ch = StatusSeries01
                 i = 5
             Case "TSMSTW2"
                 StatusSeries02.Clear()
@@ -500,8 +500,8 @@ Partial Public Class Form1
         End Select
 
         CBCurcoil1.SelectedIndex = General.Coil - 1 '1 - Coil 1: Primärwindung  2 - Coil 2,  3 -Coil 3,4 - Coil 4: Koppelleiter aufgetrennt
-        ' Gives the winding switch triggered by the combo time to settle before the buffer is
-        ' cleared.
+        Schreiben("MWIN:CWIN " & CBCurcoil1.Items(General.Coil - 1))
+        ' Gives the winding switch time to settle before the buffer is cleared.
         Thread.Sleep(200)
         SP1.DiscardInBuffer()
         Schreiben(s)
@@ -523,7 +523,7 @@ Partial Public Class Form1
             Case 1
                 Devices(1).Volt = IVolt("1")
                 ua = SWaveAusw(w, i)
-                SWaveAnzeigen(MainChart, ch, 1)
+                SWaveAnzeigen(MainChart, ch, i)
                 TB1Voltpeak.Text = ua.ToString("###0.0")
             Case 2
                 Devices(2).Volt = IVolt("2")

@@ -47,11 +47,9 @@ Partial Public Class Form1
         ' Kopf  CSV-Datei schreiben
         Dim Schreib As String = "Datum :;" & DateTime.Now.ToLongDateString() & vbCrLf
         Schreib = Schreib & "StartZeit :;" & DateTime.Now.ToShortTimeString() & vbCrLf
-        ' These three values come from MLMSerie.General, not from the text boxes saved to the INI
-        ' file above.
-        Schreib = Schreib & "Prüfling :;" & MLMSerie.General.Prüfling & vbCrLf
-        Schreib = Schreib & "Prüfer :;" & MLMSerie.General.Prüfer & vbCrLf
-        Schreib = Schreib & "Auftrag :;" & MLMSerie.General.Batch & vbCrLf
+        Schreib = Schreib & "Prüfling :;" & Me.TBPrüfling.Text & vbCrLf
+        Schreib = Schreib & "Prüfer :;" & Me.TBPrüfer.Text & vbCrLf
+        Schreib = Schreib & "Auftrag :;" & Me.TBBatch.Text & vbCrLf
         Schreib = Schreib & "Prüfgerät :;" & TBPrüfgerät.Text & vbCrLf
         Schreib = Schreib & "Ser. Nr :;" & DeviceSerialNumberTextBox.Text & vbCrLf
 

@@ -216,8 +216,10 @@ Module PT5040
             Case "MWINdow:CWINdow"
                 If Fensternamen.Contains(arg.ToUpperInvariant()) Then Geraet(befehl) = arg.ToUpperInvariant()
             Case "TRIGger"
+                ' The test runs through the coil windows of the test window and stays on the last.
                 For Each name As String In Geraet("MWINdow:TWINdow").Split("-"c)
                     Fen(name)
+                    Geraet("MWINdow:CWINdow") = name
                 Next
                 For Each kv As KeyValuePair(Of String, Fenster) In Fensterliste
                     kv.Value.Test = Aufnehmen(kv.Key, kv.Value, True)
