@@ -403,9 +403,9 @@ Partial Public Class Form1
 
     Private Sub TSB3TWave_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles TSB3TWave.Click
         Dim Antwort As String = Abfragen("FETC:TWAVE?")
-        ' A "Timeout" reply or a two-character reply ends the handler without touching the text
-        ' box.
-        If Antwort = "Timeout" Then Exit Sub
+        ' A "Timeout" or "ERROR" (port closed) reply or a two-character reply ends the handler
+        ' without touching the text box.
+        If Antwort = "Timeout" Or Antwort = "ERROR" Then Exit Sub
         If Antwort.Length = 2 Then
             Exit Sub
         End If
@@ -416,7 +416,7 @@ Partial Public Class Form1
 
     Private Sub TSB3SWave_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles TSB3SWave.Click
         Dim Antwort As String = Abfragen("FETC:SWAVE?")
-        If Antwort = "Timeout" Then Exit Sub
+        If Antwort = "Timeout" Or Antwort = "ERROR" Then Exit Sub
         If Antwort.Length = 2 Then
             Exit Sub
         End If
