@@ -1,7 +1,7 @@
 #!/usr/bin/env bash
 # Starts or stops the tester's stand-in: socat joins the program's port (PT5040_PORT, default
 # /dev/ttyUSB0) to a second pseudo-terminal on which stubs/PT5040 answers as a PT5040.
-#   bash stubs/device.sh start   builds what is missing, starts both, prints LD_PRELOAD=... for
+#   bash stubs/device.sh start   builds what is missing or older than its source, starts both, prints LD_PRELOAD=... for
 #                                the program (stubs/ptyserial makes the pty act as a serial port)
 #   bash stubs/device.sh stop
 # Pids and logs go to PT5040_STATE (default /tmp/pt5040); pt5040.log holds every received line.
@@ -32,8 +32,8 @@ waitfor() {
 
 case "$1" in
 start)
-    [ -f "$exe" ] || dotnet build -c Release "$here/PT5040/PT5040.vbproj" >&2
-    [ -f "$lib" ] || gcc -shared -fPIC -O2 -o "$lib" "$here/ptyserial/ptyserial.c" -ldl -pthread
+    [ "$exe" -nt "$here/PT5040/PT5040.vb" ] || dotnet build -c Release "$here/PT5040/PT5040.vbproj" >&2
+    [ "$lib" -nt "$here/ptyserial/ptyserial.c" ] || gcc -shared -fPIC -O2 -o "$lib" "$here/ptyserial/ptyserial.c" -ldl -pthread
     stop
     mkdir -p "$state"
     nohup socat pty,link="$port",raw,echo=0 pty,link="$state/tty",raw,echo=0 \
