@@ -191,8 +191,8 @@ Partial Public Class Form1
             pos = Min(10, Max(1, pos))
             Dim s2 As String = sender.name.substring(sender.name.length - 1, 1)
 
-            ' The coil comes from General.Coil as last set, not from the sender's name.
-            Schreiben("NWIND:CWIN " & CBCurcoil1.Items(General.Coil - 1))
+            ' The coil comes from the last character of the sender's name.
+            Schreiben("MWIN:CWIN " & CBCurcoil1.Items(s2 - 1))
             Call Thread.Sleep(50)
             Schreiben("COMP:PHAS:POSI " & pos)
             Schreiben("DISP:PAGE MSETUP")
@@ -221,10 +221,10 @@ Partial Public Class Form1
             ElseIf IEnde < Istart Then
                 Exit Sub
             End If
-            ' This sends the same clamped "start, end" pair as the other range handlers, under
-            ' COMP:AREA:DIFF.
-            Schreiben("COMP:AREA:DIFF " & Istart & ", " & IEnde)
-            Comperators(General.Coil).AreaDiff = Istart.ToString & ", " & IEnde.ToString
+            ' This sends the same clamped "start, end" pair as the other range handlers, for the
+            ' zone (COMP:DIFF).
+            Schreiben("COMP:DIFF:RANGE " & Istart & ", " & IEnde)
+            Comperators(General.Coil).ZoneRange = Istart.ToString & ", " & IEnde.ToString
             Schreiben("DISP:PAGE MSETUP")
         End If
     End Sub
@@ -238,9 +238,9 @@ Partial Public Class Form1
 
     Private Sub BZIMax_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles BZIMax.Click
         Schreiben("IVOLT:VOLT MAX")
-        ' The text box and the stored value both take the device's maxIVolt for the current coil.
-        TBIVolt.Text = Devices(General.Coil).maxIVolt
-        SIVolts(General.Coil).Volt = Devices(General.Coil).maxIVolt
+        ' The text box and the stored value both take the device's maxIVolt, kept in Devices(0).
+        TBIVolt.Text = Devices(0).maxIVolt
+        SIVolts(General.Coil).Volt = Devices(0).maxIVolt
     End Sub
 
     Private Sub TBIVolt_KeyDown(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyEventArgs) Handles TBIMP1.KeyDown, TBVolt1.KeyDown, TBIMP2.KeyDown, TBIMP3.KeyDown, TBImp4.KeyDown, TBVolt2.KeyDown, TBVolt3.KeyDown, TBVolt4.KeyDown
@@ -276,12 +276,12 @@ Partial Public Class Form1
                 IEnde = CInt(TBIEVolt.Text)
                 Istep = CInt(TBIStep.Text)
             End If
-            ' Start and end must both lie in 100..maxIVolt of the current coil, and end must not
-            ' be below start. The step value is not range-checked. For 100, 500 and 50, the
+            ' Start and end must both lie in 100..maxIVolt of the device, and end must not be
+            ' below start. The step value is not range-checked. For 100, 500 and 50, the
             ' command sent is "IVOLT:BVOLT 100,500,50".
-            If Istart < 100 Or Istart > Devices(General.Coil).maxIVolt Then
+            If Istart < 100 Or Istart > Devices(0).maxIVolt Then
                 Exit Sub
-            ElseIf IEnde < 100 Or IEnde > Devices(General.Coil).maxIVolt Then
+            ElseIf IEnde < 100 Or IEnde > Devices(0).maxIVolt Then
                 Exit Sub
             ElseIf IEnde < Istart Then
                 Exit Sub
@@ -292,13 +292,10 @@ Partial Public Class Form1
         End If
     End Sub
 
-    Private Sub TBIImp_KeyDown(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyEventArgs) Handles TBISVolt.KeyDown
+    Private Sub TBIImp_KeyDown(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyEventArgs) Handles TBIImp.KeyDown
         If Geladen = False Then Exit Sub
         If e.KeyCode = Keys.Enter Then
-            Dim s As String = CStr(sender.name)
-            General.Coil = s.Substring((s.Length - 1), 1)
-
-            'select Coil
+            ' The box has no coil number in its name; the window of General.Coil is selected.
             Schreiben("MWIN:CWIN " & CBCurcoil1.Items(General.Coil - 1))
             Call Thread.Sleep(10)
             If (IsNumeric(TBIImp.Text)) Then
@@ -318,7 +315,8 @@ Partial Public Class Form1
         If e.KeyCode = Keys.Enter Then
 
             Dim s As String = CStr(sender.name)
-            General.Coil = s.Substring((s.Length - 1), 1)
+            ' TBIEImp on the function tab has no coil digit and keeps General.Coil.
+            If IsNumeric(s.Substring(s.Length - 1)) Then General.Coil = s.Substring((s.Length - 1), 1)
 
             'select Coil
             Schreiben("MWIN:CWIN " & CBCurcoil1.Items(General.Coil - 1))
@@ -362,7 +360,7 @@ Partial Public Class Form1
         Devices(General.Coil).SRateT = Abfragen("SRATE:RATE?")
     End Sub
 
-    Private Sub RBscycl_CheckedChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles RBscycl.CheckedChanged
+    Private Sub RBscycl_CheckedChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles RBscycl.CheckedChanged, RBOCYCL.CheckedChanged, RBOSAMP.CheckedChanged
 
         ' Only the button becoming checked sends the mode. Unchecking sends nothing.
         If sender.checked Then

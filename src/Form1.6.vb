@@ -76,7 +76,7 @@ Partial Public Class Form1
     Private Sub BTSamplFrage_Click(sender As Object, e As EventArgs) Handles BTSamplFrage.Click
         Dim anfr As String = Abfragen("SRATE:RATE? ")
         TBSampl.Text = anfr
-        Devices(General.Coil).SRate = anfr
+        Devices(General.Coil).SRateT = anfr
     End Sub
 
 
@@ -392,9 +392,9 @@ Partial Public Class Form1
             io = TBSEnd1.Text
             is1 = TBMSStep1.Text
             ' The start voltage must be at least 100 and not above the end voltage. The end
-            ' voltage must not exceed maxIVolt of the current coil.
+            ' voltage must not exceed maxIVolt of the device.
             If iu < 100 Or iu > io Then Exit Sub
-            If io < 100 Or io > Devices(General.Coil).maxIVolt Then Exit Sub
+            If io < 100 Or io > Devices(0).maxIVolt Then Exit Sub
             If io < iu Then Exit Sub
             Dim SName As String = sender.name
             General.Coil = CInt(SName.Substring(SName.Length - 1, 1))

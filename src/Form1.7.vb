@@ -54,7 +54,7 @@ Partial Public Class Form1
             Select Case Text.ToLower
                 Case "cbastate"
                     bereich = "AREA"
-                    Comperators(General.Coil).AreaState = KunrStr
+                    Comperators(General.Coil).AreaState = sender.text
 
                 Case "cbcorstate"
                     bereich = "COR"
@@ -62,11 +62,11 @@ Partial Public Class Form1
 
                 Case "cbpstate"
                     bereich = "PHAS"
-                    Comperators(General.Coil).PhaState = KunrStr
+                    Comperators(General.Coil).PhaState = sender.text
 
                 Case "cbzstate"
                     bereich = "DIFF"
-                    Comperators(General.Coil).ZoneState = KunrStr
+                    Comperators(General.Coil).ZoneState = sender.text
 
                 Case Else
                     ' An unmatched name returns before anything is sent to the instrument.
@@ -92,7 +92,7 @@ Partial Public Class Form1
 
             If IsNumeric(TBPos.Text) Then
 
-                Dim txt As Single = TBPPos1.Text
+                Dim txt As Single = TBPos.Text
 
                 ' Values below 1 are raised to 1. Unlike the limit boxes, there is no upper bound
                 ' here.
@@ -633,6 +633,8 @@ Partial Public Class Form1
             If General.Coil > General.MaxCoil Then General.Coil = General.MaxCoil
             Schreiben("MWIN:WTYP " & DeviceLink.Coiltyp(Type))
 
+            ' For Mono: its list position survives a shorter list and would throw on the next selection.
+            CType(BindingContext(DeviceLink.TCoil), CurrencyManager).Refresh()
             CBtestCoil.DataSource = DeviceLink.TCoil
             CBCurcoil1.DataSource = DeviceLink.CCoil
 

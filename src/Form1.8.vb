@@ -39,16 +39,19 @@ Partial Public Class Form1
         If Ändern Then
 
 
-            ' Setting the source to Nothing and back forces the combo to rebind and reload CCoil.
-            CBCurcoil1.DataSource = Nothing
-            CBCurcoil1.DataSource = CCoil
             Dim win As String = CBtestCoil.Text
-            ' An empty winding leaves after the rebind, so nothing is tested or sent.
+            ' An empty winding leaves at once, so nothing is tested or sent.
             If sender.Text = "" Then
 
                 Exit Sub
             End If
             WireTest(win)
+            ' Setting the source to Nothing and back forces the combo to rebind and reload CCoil,
+            ' which WireTest has just filled with the coils of this test window.
+            CBCurcoil1.DataSource = Nothing
+            ' For Mono: its list position survives a shorter list and would throw on the next selection.
+            CType(BindingContext(CCoil), CurrencyManager).Refresh()
+            CBCurcoil1.DataSource = CCoil
 
 
             If Geladen Then
@@ -231,6 +234,8 @@ Partial Public Class Form1
         For x = 1 To General.MaxCoil
             General.Coil = x
             CBCurcoil1.SelectedIndex = x - 1
+            ' The coil's window is selected on the device so that the queries read that coil.
+            Schreiben("MWIN:CWIN " & CBCurcoil1.Items(x - 1))
             EinzelFragen(x)
             MeasSetupEintragen(x)
         Next
