@@ -9,13 +9,12 @@ Public Module DeviceLink
     Public SP1 As SerialPort
     ''' <summary>
     ''' Accepts a wiring mode in short or long form and returns the long form, or an empty string
-    ''' for an unknown mode. Fills TCoil with test channels and CCoil with connection channels and
+    ''' for an unknown mode. Fills TCoil with test channels, adds connection channels to CCoil and
     ''' sets MaxCoil.
     ''' </summary>
     Public Function Wire(ByVal t As String) As String
-        ' Both lists are emptied first, so CCoil holds only the coils of this mode.
+        ' Only TCoil is emptied; CCoil entries are appended to what it already holds.
         TCoil.Clear()
-        CCoil.Clear()
         Dim NewType As String = ""
         Select Case t
             Case "1Coil", "One Coil"
