@@ -514,13 +514,13 @@ Partial Public Class Form1
         If Geladen = True Then
             If sender.checked = True Then
                 Schreiben("COMP:" & sender.text & ":STAT ON")
-                SWer = "ON"
+                SWer = "On"
             Else
                 Schreiben("COMP:" & sender.text & ":STAT OFF")
-                SWer = "OFF"
+                SWer = "Off"
             End If
             ' The checkbox text is both the command keyword and the key here. "DIFF" is stored as
-            ' the zone state.
+            ' the zone state, in the device's spelling "On"/"Off" that the test evaluation reads.
             Select Case sender.text
                 Case "AREA"
                     Comperators(General.Coil).AreaState = SWer
@@ -537,10 +537,10 @@ Partial Public Class Form1
     Private Sub CBCOMP_CheckedChanged(sender As Object, e As EventArgs) Handles CBCOMP.CheckedChanged
         If sender.checked Then
             Schreiben("COMP:STAT ON")
-            Comperators(General.Coil).State = "ON"
+            Comperators(General.Coil).State = "On"
         Else
             Schreiben("COMP:STAT OFF")
-            Comperators(General.Coil).State = "OFF"
+            Comperators(General.Coil).State = "Off"
         End If
     End Sub
 

@@ -146,6 +146,8 @@ Partial Public Class Form1
                 ' separator.
                 Dim txt As Single = sender.Text
                 Dim bereich As String = ""
+                ' The limit is stored for the coil in the box's name.
+                General.Coil = sender.name.Substring(sender.name.Length - 1, 1)
 
                 txt = Math.Max(txt, 1)
                 txt = Math.Min(99, txt)
@@ -171,8 +173,7 @@ Partial Public Class Form1
 
 
                 Dim KunrStr As String = sender.name
-                ' The window selected below uses the digit from the sender's name. The stored
-                ' limit above uses General.Coil.
+                ' The window selected below uses the digit from the sender's name too.
                 Dim Kunr As String = KunrStr.Substring(sender.name.ToString.Length - 1, 1)
 
                 Schreiben("MWIND:CWIN " & CBCurcoil1.Items(Kunr - 1))

@@ -119,6 +119,9 @@ Public Class EinstellungenTests
                           "COMP:COR:RANGE 300, 4000", "DISP:PAGE MSETUP", "MWIND:CWIN " & Fenster(1), "COMP:PHAS:POS 7", "DISP:PAGE MSETUP"}, l)
             Assert.Equal({"Off", "100,5000;", "200,3000;", "300,4000;", "7;"},
                          {Frage("COMP:PHAS:STAT?"), Frage("COMP:AREA:RANG?"), Frage("COMP:DIFF:RANG?"), Frage("COMP:COR:RANG?"), Frage("COMP:PHAS:POS?")})
+            ' Kept in the device's spelling, which the test evaluation reads.
+            Dim c = DorleNex.MLMSerie.Comperators(1)
+            Assert.Equal({"On", "On", "Off"}, {c.State, c.AreaState, c.PhaState})
         Finally
             Zurück("COMP:PHAS:STAT ON", "COMP:AREA:RANGE 10,6000", "COMP:DIFF:RANGE 10,6000", "COMP:COR:RANGE 10,6000", "COMP:PHAS:POS 3")
         End Try
@@ -352,12 +355,16 @@ Public Class EinstellungenTests
     <InlineData("TBCorLim1", "20", "COMP:COR:DIFF 20")>
     <InlineData("TBPLim2", "x", Nothing)>
     Public Sub GrenzenLiegenZwischen1Und99(ByVal Box As String, ByVal Wert As String, ByVal Erwartet As String)
+        Ui(Sub() Klick(F.BTCur1))
         Dim l = Gesendet(Sub() Tippen(Box, Wert))
         If Erwartet Is Nothing Then
             Assert.Empty(l)
         Else
             Assert.Equal({"MWIND:CWIN " & Fenster(CInt(Box.Substring(Box.Length - 1))), Erwartet, "DISP:PAGE MSETUP"}, l)
             Assert.Equal(Erwartet.Split(" "c)(1) & ";", Frage(Erwartet.Split(" "c)(0) & "?"))
+            ' The limit is kept for the coil in the box's name, whichever coil was current.
+            Dim c = DorleNex.MLMSerie.Comperators(CInt(Box.Substring(Box.Length - 1)))
+            Assert.Equal(Erwartet.Split(" "c)(1), If(Box.StartsWith("TBA"), c.AreaDiff, If(Box.StartsWith("TBZ"), c.ZoneDiff, If(Box.StartsWith("TBCor"), c.CorDiff, c.PhaDiff))))
             Zurück(Erwartet.Split(" "c)(0) & If(Box.StartsWith("TBCor"), " 20", " 10"), "MWIN:CWIN " & Fenster(1))
         End If
     End Sub
