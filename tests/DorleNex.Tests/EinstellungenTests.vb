@@ -47,18 +47,9 @@ Public Class EinstellungenTests
         Return Ui(Function() CStr(F.CBCurcoil1.Items(Kunr - 1)))
     End Function
 
-    ''' <summary>Sends commands as they are, to put the device back.</summary>
-    Private Sub Zurück(ByVal ParamArray Befehle() As String)
-        Ui(Sub()
-               For Each b As String In Befehle
-                   F.Schreiben(b)
-               Next
-           End Sub)
-    End Sub
-
     <Fact>
     Public Sub LesenHoltJedeSpuleAusIhremFenster()
-        Zurück("MWIN:CWIN " & Fenster(2), "COMP:AREA:RANGE 123,4567", "MWIN:CWIN " & Fenster(1))
+        Senden("MWIN:CWIN " & Fenster(2), "COMP:AREA:RANGE 123,4567", "MWIN:CWIN " & Fenster(1))
         Try
             Dim l = Gesendet(Sub() Klick(F.TSBLesen))
             Dim Wahl As Integer = l.IndexOf("MWIN:CWIN " & Fenster(2))
@@ -67,7 +58,7 @@ Public Class EinstellungenTests
             Assert.Equal({"123", "4567"}, Ui(Function() {F.TBAStart2.Text, F.TBAEnde2.Text}))
             Assert.NotEqual("123", Ui(Function() F.TBAStart1.Text))
         Finally
-            Zurück("MWIN:CWIN " & Fenster(2), "COMP:AREA:RANGE 10,6000", "MWIN:CWIN " & Fenster(1))
+            Senden("MWIN:CWIN " & Fenster(2), "COMP:AREA:RANGE 10,6000", "MWIN:CWIN " & Fenster(1))
         End Try
     End Sub
 
@@ -94,7 +85,7 @@ Public Class EinstellungenTests
                F.RBIW.Checked = True
                F.CBSON.Checked = False
            End Sub)
-        Zurück("DISP:GRID " & Vorher(0), "DISP:COR " & Vorher(1))
+        Senden("DISP:GRID " & Vorher(0), "DISP:COR " & Vorher(1))
     End Sub
 
     <Fact>
@@ -123,7 +114,7 @@ Public Class EinstellungenTests
             Dim c = DorleNex.MLMSerie.Comperators(1)
             Assert.Equal({"On", "On", "Off"}, {c.State, c.AreaState, c.PhaState})
         Finally
-            Zurück("COMP:PHAS:STAT ON", "COMP:AREA:RANGE 10,6000", "COMP:DIFF:RANGE 10,6000", "COMP:COR:RANGE 10,6000", "COMP:PHAS:POS 3")
+            Senden("COMP:PHAS:STAT ON", "COMP:AREA:RANGE 10,6000", "COMP:DIFF:RANGE 10,6000", "COMP:COR:RANGE 10,6000", "COMP:PHAS:POS 3")
         End Try
     End Sub
 
@@ -148,7 +139,7 @@ Public Class EinstellungenTests
             Assert.Equal({"1500V", "5000"}, Ui(Function() {F.TBSpannung.Text, F.TBIVolt.Text}))
             Assert.Equal({"5000;", "5;", "2;", "4;"}, {Frage("IVOLT:VOLT?"), Frage("IVOLT:TIMP?"), Frage("IVOLT:EIMP?"), Frage("IVOLT:DTIME?")})
         Finally
-            Zurück("IVOLT:VOLT 1000", "IVOLT:BVOLT 500,1000,100", "IVOLT:TIMP 3", "IVOLT:EIMP 1", "IVOLT:DTIME 1")
+            Senden("IVOLT:VOLT 1000", "IVOLT:BVOLT 500,1000,100", "IVOLT:TIMP 3", "IVOLT:EIMP 1", "IVOLT:DTIME 1")
         End Try
     End Sub
 
@@ -205,7 +196,7 @@ Public Class EinstellungenTests
                       "WADJ:EXT 2", "WADJ:EXT 8", "WADJ:MOVE LEFT", "WADJ:EXT 1"}, l)
         Assert.Equal("OCYCL", Ui(Function() F.TBSWAVE.Text))
         Assert.Equal({"1", "LEFT"}, {Frage("WADJ:EXT?"), Frage("WADJ:MOVE?")})
-        Zurück("WADJ:MOVE 0")
+        Senden("WADJ:MOVE 0")
     End Sub
 
     <Fact>
@@ -235,7 +226,7 @@ Public Class EinstellungenTests
             Assert.Equal({"MWIN:WMOD BAL", "MWIN:SMode MSTD", "MWIN:CMODE ALON"}, l.Distinct().Skip(l.Distinct().Count - 3))
             Assert.Equal({"BAL", "MSTD", "ALON"}, {Frage("MWIN:WMOD?"), Frage("MWIN:SMODE?"), Frage("MWIN:CMOD?")})
         Finally
-            Zurück("MWIN:WMOD NORM", "MWIN:SMODE SSTD", "MWIN:CMODE PUBL")
+            Senden("MWIN:WMOD NORM", "MWIN:SMODE SSTD", "MWIN:CMODE PUBL")
             Ui(Sub()
                    Wählen(F.CBCoityp, Typ)
                    Wählen(F.CBtestCoil, Prüf)
@@ -271,7 +262,7 @@ Public Class EinstellungenTests
             Assert.EndsWith("%", Ui(Function() F.TB1Area.Text))
         Finally
             Ui(Sub() F.CBComp2.SelectedIndex = 0)
-            Zurück("MWIN:CWIN " & Fenster(2), "COMP:PHAS:POS 3", "COMP:AREA:DIFF 10", "COMP:DIFF:RANGE 10,6000", "MWIN:CWIN " & Fenster(1), "TRIG:SOUR INT")
+            Senden("MWIN:CWIN " & Fenster(2), "COMP:PHAS:POS 3", "COMP:AREA:DIFF 10", "COMP:DIFF:RANGE 10,6000", "MWIN:CWIN " & Fenster(1), "TRIG:SOUR INT")
         End Try
     End Sub
 
@@ -296,7 +287,7 @@ Public Class EinstellungenTests
             Assert.Equal({"500,1500,100;", "1500;", "5;", "2;", "500kSa/s"}, {Frage("IVOLT:BVOLT?"), Frage("IVOLT:VOLT?", 2), Frage("IVOLT:TIMP?"), Frage("IVOLT:EIMP?"), Frage("SRATE:RATE?")})
             Assert.Equal({"4;", "Off", "EXT", "STD"}, {Frage("IVOLT:DTIME?"), Frage("IVOLT:VADJ?"), Frage("TRIG:SOUR?"), Frage("DISP:WAVE?")})
         Finally
-            Zurück(w2, "IVOLT:VOLT 1000", "IVOLT:TIMP 3", "IVOLT:EIMP 1", "SRATE:RATE 10MSa/s", "MWIN:CWIN " & Fenster(1), "IVOLT:BVOLT 500,1000,100")
+            Senden(w2, "IVOLT:VOLT 1000", "IVOLT:TIMP 3", "IVOLT:EIMP 1", "SRATE:RATE 10MSa/s", "MWIN:CWIN " & Fenster(1), "IVOLT:BVOLT 500,1000,100")
             Ui(Sub()
                    F.SVadjComboBox.SelectedIndex = 0
                    F.CBMSTrig.SelectedIndex = 0
@@ -365,7 +356,7 @@ Public Class EinstellungenTests
             ' The limit is kept for the coil in the box's name, whichever coil was current.
             Dim c = DorleNex.MLMSerie.Comperators(CInt(Box.Substring(Box.Length - 1)))
             Assert.Equal(Erwartet.Split(" "c)(1), If(Box.StartsWith("TBA"), c.AreaDiff, If(Box.StartsWith("TBZ"), c.ZoneDiff, If(Box.StartsWith("TBCor"), c.CorDiff, c.PhaDiff))))
-            Zurück(Erwartet.Split(" "c)(0) & If(Box.StartsWith("TBCor"), " 20", " 10"), "MWIN:CWIN " & Fenster(1))
+            Senden(Erwartet.Split(" "c)(0) & If(Box.StartsWith("TBCor"), " 20", " 10"), "MWIN:CWIN " & Fenster(1))
         End If
     End Sub
 
@@ -390,7 +381,7 @@ Public Class EinstellungenTests
             Assert.Equal(Gilt, l.Contains("IVOLT:BVOLT " & Start & "," & Ende & "," & Schritt))
             If Not Gilt Then Assert.Empty(l)
         Next
-        Zurück("IVOLT:BVOLT 500,1000,100")
+        Senden("IVOLT:BVOLT 500,1000,100")
     End Sub
 
     ''' <summary>The impulse count boxes send 1..10 and refuse other numbers; the window is chosen first.</summary>
@@ -405,7 +396,7 @@ Public Class EinstellungenTests
         Dim l = Gesendet(Sub() Tippen(Box, Wert))
         Dim Wahl As String = "MWIN:CWIN " & Fenster(If(Box.EndsWith("2"), 2, 1))
         Assert.Equal(If(Erwartet Is Nothing, {Wahl}, {Wahl, Erwartet}), l)
-        Zurück("IVOLT:TIMP 3", "IVOLT:EIMP 1", "MWIN:CWIN " & Fenster(1))
+        Senden("IVOLT:TIMP 3", "IVOLT:EIMP 1", "MWIN:CWIN " & Fenster(1))
     End Sub
 
     ''' <summary>The trigger delay value goes out clamped to 0..99.9; a non-numeric value is refused with a box.</summary>

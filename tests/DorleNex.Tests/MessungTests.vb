@@ -42,14 +42,6 @@ Public Class MessungTests
         Return IO.File.ReadAllLines(Datei).SkipWhile(Function(z) Not z.StartsWith("Time [µs]")).Count() - 1
     End Function
 
-    Private Sub Senden(ParamArray Befehle() As String)
-        Ui(Sub()
-               For Each b In Befehle
-                   f.Schreiben(b)
-               Next
-           End Sub)
-    End Sub
-
     <Fact>
     Public Sub TestAufDreiSpulenZeigtErgebnisseFarbenUndKurven()
         Dim Alt = Wicklung("Three Coil")

@@ -212,6 +212,17 @@ Public Module Programm
         End Try
     End Function
 
+    ''' <summary>
+    ''' Sends commands to the device as they are, through the program's own Schreiben.
+    ''' </summary>
+    Public Sub Senden(ParamArray Befehle() As String)
+        Ui(Sub()
+               For Each b As String In Befehle
+                   Haupt.Schreiben(b)
+               Next
+           End Sub)
+    End Sub
+
     Public Sub Enter(ByVal c As Control)
         Ereignis(c, "KeyDown", New KeyEventArgs(Keys.Enter))
     End Sub
