@@ -20,7 +20,7 @@ Partial Public Class Form1
             End If
             Inidatei.WertSchreiben("COM", "ComPort", "COM1")
         End If
-        General.CsvFile = Inidatei.WertLesen("Allg", "CSV", "", 1024)
+        General.CsvFile = Inidatei.WertLesen("Allg", "CsvFile", "", 1024)
         General.Prüfling = Inidatei.WertLesen("Allg", "Prüfling", "", 1024)
         TBPrüfling.Text = General.Prüfling
         General.Prüfer = Inidatei.WertLesen("Allg", "Prüfer", "", 1024)

@@ -336,6 +336,7 @@ Partial Public Class Form1
                 Kurvenladen(1, arr1, MainChart, TimeWave1)
                 KLadenundAuswerten(1, arr1, MainChart, TimeWave1)
                 TB1Testpeak.Text = Devices(1).Peak
+                General.Coil = 1
 
                 MesZuArea(Comperators(1), TB1Area)
                 ApplyCorToTextBox(Comperators(1), TB1Corona)

@@ -28,8 +28,7 @@ Partial Public Class Form1
         Devices(General.Coil).Frequenz = A.Substring(0, A.Length - 3)
         Devices(General.Coil).EHFreq = A.Substring(A.Length - 3, 3)
 
-        A = SampleRate("")
-        ' SRateT must be at least five characters long, or Substring throws.
+        A = SampleRate(General.Coil)
         TBWSAmp.Text = Devices(General.Coil).SRateT.Substring(0, Devices(General.Coil).SRateT.Length - 5)
         TBEHsam.Text = Devices(General.Coil).EHSRate
 
@@ -156,9 +155,9 @@ Partial Public Class Form1
             Case "One Coil"
                 A = A & "Pass/Fail; " & Devices(1).Pass & vbCrLf
                 A = A & "Time [µs];standard wave; test wave" & vbCrLf
-                ' Exactly 6501 points are written, so every series read here must hold at least
+                ' Exactly 6500 points are written, so every series read here must hold at least
                 ' that many. If StatusSeries01 is empty, nw(1) keeps its initial 0.
-                For i = 0 To 6500
+                For i = 0 To 6499
                     w = TimeWave1.XValues(i)
                     If StatusSeries01.YValues.Count > 0 Then nw(1) = StatusSeries01.YValues(i)
                     vw(1) = TimeWave1.YValues(i)
@@ -167,7 +166,7 @@ Partial Public Class Form1
             Case "Two Coil"
                 A = A & "Pass/Fail; " & Devices(1).Pass & ";" & Devices(2).Pass & vbCrLf
                 A = A & "Time [µs];standard wave; test wave 1;test wave 2" & vbCrLf
-                For i = 0 To 6500
+                For i = 0 To 6499
                     w = TimeWave1.XValues(i)
                     If StatusSeries01.YValues.Count > 0 Then nw(1) = StatusSeries01.YValues(i)
                     vw(1) = TimeWave1.YValues(i)
@@ -185,7 +184,7 @@ Partial Public Class Form1
                 A = A & "Phase_D:;;" & TB1Phase.Text & ";" & TB2Phase.Text & ";" & TB3Phase.Text & vbCrLf
                 A = A & vbCrLf
                 A = A & "Time [µs];standard wave; test wave 1;test wave 2;test wave 3" & vbCrLf
-                For i = 0 To 6500
+                For i = 0 To 6499
                     w = TimeWave1.XValues(i)
                     If StatusSeries01.YValues.Count > 0 Then nw(1) = StatusSeries01.YValues(i)
                     vw(1) = TimeWave1.YValues(i)
@@ -196,7 +195,7 @@ Partial Public Class Form1
             Case "Four Coil"
                 A = A & "Pass/Fail; " & Devices(1).Pass & ";" & Devices(2).Pass & ";" & Devices(3).Pass & ";" & Devices(4).Pass & vbCrLf
                 A = A & "Time [µs];standard wave; test wave 1;test wave 2;test wave 3;test wave 4" & vbCrLf
-                For i = 0 To 6500
+                For i = 0 To 6499
                     w = TimeWave1.XValues(i)
                     If StatusSeries01.YValues.Count > 0 Then nw(1) = StatusSeries01.YValues(i)
                     vw(1) = TimeWave1.YValues(i)
@@ -381,22 +380,23 @@ Partial Public Class Form1
             Dim iu As Integer = 0
             Dim io As Integer = 0
             Dim is1 As Integer = 0
-            If Not IsNumeric(TBSVolt1.Text) Then Exit Sub
-            If Not IsNumeric(TBSEnd1.Text) Then Exit Sub
-            If Not IsNumeric(TBMSStep1.Text) Then Exit Sub
+            Dim SName As String = sender.name
+            Dim k As String = SName.Substring(SName.Length - 1, 1)
+            If Not IsNumeric(MainTableLayout.Controls("TBSVolt" & k).Text) Then Exit Sub
+            If Not IsNumeric(MainTableLayout.Controls("TBSEnd" & k).Text) Then Exit Sub
+            If Not IsNumeric(MainTableLayout.Controls("TBMSStep" & k).Text) Then Exit Sub
 
             ' IsNumeric accepts decimals, and the implicit conversion to Integer rounds them. For
             ' example, "150.5" becomes 150.
-            iu = TBSVolt1.Text
-            io = TBSEnd1.Text
-            is1 = TBMSStep1.Text
+            iu = MainTableLayout.Controls("TBSVolt" & k).Text
+            io = MainTableLayout.Controls("TBSEnd" & k).Text
+            is1 = MainTableLayout.Controls("TBMSStep" & k).Text
             ' The start voltage must be at least 100 and not above the end voltage. The end
             ' voltage must not exceed maxIVolt of the device.
             If iu < 100 Or iu > io Then Exit Sub
             If io < 100 Or io > Devices(0).maxIVolt Then Exit Sub
             If io < iu Then Exit Sub
-            Dim SName As String = sender.name
-            General.Coil = CInt(SName.Substring(SName.Length - 1, 1))
+            General.Coil = CInt(k)
 
             Schreiben("MWIN:CWIN " & Me.CBCurcoil1.Items.Item(General.Coil - 1))
             System.Threading.Thread.Sleep(10)

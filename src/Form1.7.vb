@@ -486,7 +486,7 @@ Partial Public Class Form1
                 Kuco = 4
             End If
             Kurve.Clear()
-            For I = 0 To 2000 * 3 + 500
+            For I = 0 To 2000 * 3 + 499
                 Kurve.Add(ZArray(Kunr, Punktzeiger), WArray(Kunr, Punktzeiger) * Devices(Kuco).fak)
                 Punktzeiger = Punktzeiger + 1
             Next

@@ -412,8 +412,8 @@ Partial Public Class Form1
 
         End Select
 
-        TBPTest.text = Line1.MaxYValue.ToString("#0.0")
-        TBPstan.text = Line2.MaxYValue.ToString("#0.0")
+        TBPTest.text = Line2.MaxYValue.ToString("#0.0")
+        TBPstan.text = Line1.MaxYValue.ToString("#0.0")
     End Sub
 
 

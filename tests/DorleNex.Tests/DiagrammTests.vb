@@ -40,7 +40,7 @@ Public Class DiagrammTests
                        Next
                        f.ComboBox1.SelectedIndex = -1
                        f.ComboBox1.SelectedIndex = Eintrag
-                       Return {Punkte(Standard(Eintrag)), Punkte(f.Line1), Punkte(Test(Eintrag)), Punkte(f.Line2), f.TBPTest.Text, f.TBPstan.Text}
+                       Return {Punkte(Standard(Eintrag)), Punkte(f.Line1), Punkte(Test(Eintrag)), Punkte(f.Line2), f.TBPstan.Text, f.TBPTest.Text}
                    End Function)
         Assert.Equal(r(0), r(1))
         Assert.Equal(r(2), r(3))
@@ -74,9 +74,9 @@ Public Class DiagrammTests
                        f.StatusSeries04.Clear()
                        f.TimeWave4.Clear()
                        f.ComboBox1.SelectedIndex = -1
-                       f.TBPTest.Text = "vorher"
+                       f.TBPstan.Text = "vorher"
                        f.ComboBox1.SelectedIndex = 4
-                       Return {Punkte(f.Line1), f.Line2.Count.ToString(), f.TBPTest.Text}
+                       Return {Punkte(f.Line1), f.Line2.Count.ToString(), f.TBPstan.Text}
                    End Function)
         Assert.Empty(NeueBoxen().Where(Function(b) b.StartsWith("unerwartet") OrElse b.StartsWith("Fehler")))
         If Spalte < 0 Then

@@ -67,13 +67,40 @@ Public Class MessungTests
                    ' Coil 3 is read first, from the window the test ends on, also after a test.
                    Assert.NotEqual(f.TB1Area.Text, f.TB3Area.Text)
                    Assert.Equal({True, False, False}, {Devices(1).Pass, Devices(2).Pass, Devices(3).Pass})
-                   Assert.Equal({6501, 6501, 6501}, {f.TimeWave1.Count, f.TimeWave2.Count, f.TimeWave3.Count})
+                   Assert.Equal({6500, 6500, 6500}, {f.TimeWave1.Count, f.TimeWave2.Count, f.TimeWave3.Count})
                    Assert.NotEqual("", f.TB3Testpeak.Text)
                End Sub)
             Assert.Empty(NeueBoxen())
         Finally
             General.KurveLaden = AltK
             Senden("MWIN:CWIN BG", "COMP:DIFF:DIFF 10", "MWIN:CWIN CG", "COMP:AREA:DIFF 10")
+            Ui(Sub()
+                   f.TC1.SelectedTab = f.TBMSetup
+                   f.TC1.SelectedTab = f.TBMEAS
+               End Sub)
+            Wicklung(Alt)
+        End Try
+    End Sub
+
+    ''' <summary>
+    ''' A two-coil test evaluates coil 1 as coil 1: its failing zone clears its own Pass.
+    ''' </summary>
+    <Fact>
+    Public Sub TestAufZweiSpulenBewertetSpule1FürSich()
+        Dim Alt = Wicklung("Two Coil")
+        Dim Fenster1 As String = Ui(Function() CStr(f.CBCurcoil1.Items(0)))
+        Try
+            Senden("MWIN:CWIN " & Fenster1, "COMP:DIFF:DIFF 1")
+            Ui(Sub()
+                   f.TC1.SelectedTab = f.TBMEAS
+                   f.TC1.SelectedTab = f.TBMSetup
+                   f.TC1.SelectedTab = f.TBMEAS
+                   f.TSBTrigger.PerformClick()
+               End Sub)
+            Assert.Equal({Color.Tomato, Color.LightGreen}, Ui(Function() {f.TB1Zone.BackColor, f.TB2Zone.BackColor}))
+            Assert.Equal({False, True}, {Devices(1).Pass, Devices(2).Pass})
+        Finally
+            Senden("MWIN:CWIN " & Fenster1, "COMP:DIFF:DIFF 10")
             Ui(Sub()
                    f.TC1.SelectedTab = f.TBMSetup
                    f.TC1.SelectedTab = f.TBMEAS
@@ -111,7 +138,7 @@ Public Class MessungTests
                End Sub)
             Assert.Equal(Test(0), Ui(Function() Tal(f.TimeWave1)))
             Assert.Equal(Std(0), Ui(Function() Tal(f.StatusSeries01)))
-            Assert.Equal(6501, Ui(Function() f.StatusSeries01.Count))
+            Assert.Equal(6500, Ui(Function() f.StatusSeries01.Count))
             Assert.DoesNotContain("", Ui(Function() {f.TB1Voltpeak.Text, f.TB2Voltpeak.Text, f.TB3Voltpeak.Text, f.TB1Testpeak.Text, f.TB2Testpeak.Text, f.TB3Testpeak.Text}))
             Assert.Empty(NeueBoxen())
         Finally
@@ -214,7 +241,7 @@ Public Class MessungTests
                End Sub)
             DateiAntwort(Datei)
             Ui(Sub() f.TSB1Export.PerformClick())
-            Assert.Equal(6501, Wellenzeilen(Datei))
+            Assert.Equal(6500, Wellenzeilen(Datei))
             General.CSV = "Ein"
             General.Fest_St = False
             General.ExcelPfad = "C:\User\Dokument"
@@ -225,7 +252,7 @@ Public Class MessungTests
                            f.STBStop.PerformClick()
                            Return f.TSSFile.Text
                        End Function)
-            Assert.Equal(6501, Wellenzeilen(JeTest))
+            Assert.Equal(6500, Wellenzeilen(JeTest))
             Assert.Contains("Pass/Fail;; ", IO.File.ReadAllText(JeTest))
             Assert.Empty(NeueBoxen())
         Finally
@@ -262,6 +289,26 @@ Public Class MessungTests
         Ui(Sub() Ereignis(f.TBMFS, "MouseDoubleClick", New MouseEventArgs(MouseButtons.Left, 2, 5, 5, 0)))
         Assert.Equal({CDbl(Marken(0)).ToString("F2"), CDbl(Marken(1)).ToString("F2")}, Ui(Function() {f.TBMFS.Text, f.TBMFE.Text}))
         Assert.Empty(NeueBoxen())
+    End Sub
+
+    ''' <summary>
+    ''' A rate chosen from the list is kept as the list shows it ("1M"); the wave values read the
+    ''' current coil's rate from the device.
+    ''' </summary>
+    <Fact>
+    Public Sub WellenwerteNachAbtastrateAusDerListe()
+        Try
+            Ui(Sub()
+                   f.CBSamp.SelectedIndex = f.CBSamp.Items.IndexOf("1M")
+                   f.WaveWerteToolStripMenuItem.PerformClick()
+               End Sub)
+            Assert.Equal({"1", "MSa/s"}, Ui(Function() {f.TBWSAmp.Text, f.TBEHsam.Text}))
+        Finally
+            Ui(Sub()
+                   f.Schreiben("SRATE:RATE" & General.Coil & " 10MSa/s")
+                   SampleRate(CStr(General.Coil))
+               End Sub)
+        End Try
     End Sub
 
     <Fact>
@@ -399,7 +446,7 @@ Public Class MessungTests
                                 f.Kurvenladen(2, New Char(13002) {}, f.Chart1, f.TimeWave2)
                                 Return f.TimeWave2.Count
                             End Function)
-            Assert.Equal(If(Geladen, 6501, 0), Anzahl)
+            Assert.Equal(If(Geladen, 6500, 0), Anzahl)
         Finally
             General.KurveLaden = AltK
             Devices(1).Pass = Alt(0)
