@@ -30,14 +30,14 @@ Public Module DeviceLink
                 General.MaxCoil = 1
             Case "3P4W", "3 phase 4 wire"
                 NewType = "3 phase 4 wire"
-                TCoil.Add("AB-BC-AC")
+                TCoil.Add("AG-BG-CG")
                 CCoil.Add("AG")
                 CCoil.Add("BG")
                 CCoil.Add("CG")
                 General.MaxCoil = 3
             Case "3P3W", "3 phase 3 wire"
                 NewType = "3 phase 3 wire"
-                TCoil.Add("AG-BG-CG")
+                TCoil.Add("AB-BC-AC")
                 CCoil.Add("AB")
                 CCoil.Add("BC")
                 CCoil.Add("AC")

@@ -78,8 +78,8 @@ Public Class FROption
         Else
             Communication.Lan = True
         End If
-        ' CInt throws on an empty or non-numeric port text.
-        Communication.Port = CInt(TBPort.Text)
+        ' An empty or non-numeric port text gives 0.
+        Communication.Port = Val(TBPort.Text)
         Communication.TCPIP = TBTCPIP.Text
         Communication.ComPort = CBComport.Text
         General.Fmessreihe = TBFest.Text

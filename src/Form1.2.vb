@@ -425,7 +425,7 @@ Partial Public Class Form1
                 General.Gerät = Teile(0)
                 General.SerNr = Teile(1)
                 General.VersNr = Teile(2) & "." & Teile(3)
-            Else
+            ElseIf Teile.Length > 2 Then
                 General.Gerät = Teile(1)
                 General.VersNr = Teile(2)
             End If

@@ -238,7 +238,7 @@ Partial Public Class Form1
             w = TBTDWert.Text
             w = Math.Min(99.9, w)
             w = Math.Max(0, w)
-            Schreiben("TRIG:DELay " & w.ToString)
+            Schreiben("TRIG:DELay " & w.ToString.Replace(",", "."))
             Devices(General.Coil).TDelay = TBTDWert.Text
         Else
             MsgBox("No numeric Value")
@@ -470,6 +470,8 @@ Partial Public Class Form1
         ' unchanged.
         If Comperators(i).State = "On" Then
             BtxText = Abfragen("FETCH:CRES?")
+            ' On a timeout the previous results stay, as the peak does.
+            If BtxText = "Timeout" Then Exit Sub
             BtxText = BtxText.Replace(";", "")
             ' The CRES reply is split on commas and the values are taken from indices 1, 3, 5 and
             ' 7. A reply with fewer than eight fields throws here.

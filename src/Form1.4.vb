@@ -461,9 +461,9 @@ Partial Public Class Form1
         Timer1.Enabled = False
     End Sub
     Private Sub TBSpannung_KeyDown(sender As Object, e As KeyEventArgs) Handles TBSpannung.KeyDown
-        ' This handler runs on every key press while the text is numeric. Values are clamped to
-        ' 100..5000, so 7000 sends 5000 and 50 sends 100.
-        If IsNumeric(TBSpannung.Text) Then
+        ' Enter commits the numeric text. Values are clamped to 100..5000, so 7000 sends 5000 and
+        ' 50 sends 100.
+        If e.KeyCode = Keys.Enter AndAlso IsNumeric(TBSpannung.Text) Then
             Dim Volt As Integer = TBSpannung.Text
             Volt = Math.Min(5000, Math.Max(100, Volt))
             Schreiben("IVOLT:VOLT " & Volt)

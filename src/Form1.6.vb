@@ -47,7 +47,7 @@ Partial Public Class Form1
                 Devices(General.Coil).Time = (time * 1000000).ToString("F2")
                 Devices(General.Coil).EHTime = "µs"
             Case Else
-                Devices(General.Coil).Time = time * 10000000
+                Devices(General.Coil).Time = time * 1000000000
                 Devices(General.Coil).EHTime = "ns"
         End Select
         TBWTime.Text = CSng(Devices(General.Coil).Time).ToString("F2")

@@ -325,10 +325,10 @@ Partial Public Class Form1
         Try
             ' ReadLine blocks until a newline or the port's ReadTimeout. Any exception is
             ' swallowed and P1VM2 stays 0.
-            rr = SP1.ReadLine()
-            rr = rr.Replace("V;", "")
+            Dim Spitze As String = SP1.ReadLine()
+            Spitze = Spitze.Replace("V;", "")
 
-            P1VM2 = rr.Replace(".", ",")
+            P1VM2 = Spitze.Replace(".", ",")
         Catch ex As Exception
         End Try
 
@@ -597,8 +597,7 @@ Partial Public Class Form1
         TBMFS.Text = (OD(0) / 650 * TBWTime.Text).ToString("F2")
         TBMFE.Text = (OD(1) / 650 * TBWTime.Text).ToString("F2")
 
-        ' This reply keeps its ";" because, unlike the frequency reply, it is not stripped.
-        AS0 = Abfragen("MEAS:TIME?")
+        AS0 = Abfragen("MEAS:TIME?").Replace(";", "")
         OD = AS0.Split(CChar(","))
         TBMTS.Text = OD(0)
         TBMTE.Text = OD(1)

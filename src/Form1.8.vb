@@ -189,7 +189,7 @@ Partial Public Class Form1
             End If
         End If
         General.Coil = 2
-        If CBCurcoil1.Items.Count > 0 Then
+        If CBCurcoil1.Items.Count > 1 Then
             CBCurcoil1.SelectedIndex = 1
         End If
     End Sub
@@ -205,7 +205,7 @@ Partial Public Class Form1
             End If
         End If
         General.Coil = 3
-        If CBCurcoil1.Items.Count > 0 Then
+        If CBCurcoil1.Items.Count > 2 Then
             CBCurcoil1.SelectedIndex = 2
         End If
     End Sub
@@ -221,7 +221,9 @@ Partial Public Class Form1
             End If
         End If
         General.Coil = 4
-        CBCurcoil1.SelectedIndex = 3
+        If CBCurcoil1.Items.Count > 3 Then
+            CBCurcoil1.SelectedIndex = 3
+        End If
     End Sub
 
     Private Sub TSBLesen_Click(ByVal sender As Object, ByVal e As System.EventArgs) Handles TSBLesen.Click
@@ -361,10 +363,8 @@ Partial Public Class Form1
                 Dim Ergebnis As DialogResult = OpenFileDialog1.ShowDialog() ' Bereitstellen des OpenFileDialog im modalen Modus
                 If Ergebnis = Windows.Forms.DialogResult.OK Then  ' Auswerten des Dialog-Ergebnisses
                     strData = My.Computer.FileSystem.ReadAllText(OpenFileDialog1.FileName)
-                    ' The string is converted to its first character, so this splits on carriage
-                    ' return only and each later line keeps a leading line feed, which is stripped
-                    ' before parsing.
-                    gg = strData.Split(vbCrLf)
+                    ' Splits on the whole line break, so no line keeps a line feed.
+                    gg = strData.Split({vbCrLf}, StringSplitOptions.None)
                     General.Datum = gg(0)
                     General.Uhrzeit = gg(1)
                     s = gg(10).Split(";")
@@ -377,6 +377,7 @@ Partial Public Class Form1
                         ' A non-numeric entry or cancel leaves the sub with both lines already
                         ' cleared and the peak boxes unchanged.
                         If Not Integer.TryParse(InputBox("Coil Nr. wählen 1- " & l), nr) Then Exit Sub
+                        If nr > l Then Exit Sub
                         Select Case nr
                             Case 1
 
@@ -400,15 +401,14 @@ Partial Public Class Form1
                         i12 = CType(s(nr + 1), Single)
                         Line1.Add(i11, i12)
                     Next
-                End If
-                ' This also runs after a CSV load or a cancelled dialog, so Line1 then holds the
-                ' file points plus the coil 4 points; TimeWave4 is indexed by the count of
-                ' StatusSeries04 and must hold at least as many points.
-                For i = 0 To (StatusSeries04.Count - 1)
-                    Line1.Add(StatusSeries04.XValues(i), StatusSeries04.YValues(i))
-                    Line2.Add(TimeWave4.XValues(i), TimeWave4.YValues(i))
+                Else
+                    ' A cancelled dialog shows coil 4's waves, each with its own points.
+                    For i = 0 To (StatusSeries04.Count - 1)
+                        Line1.Add(StatusSeries04.XValues(i), StatusSeries04.YValues(i))
+                        If i < TimeWave4.Count Then Line2.Add(TimeWave4.XValues(i), TimeWave4.YValues(i))
 
-                Next
+                    Next
+                End If
 
         End Select
 
@@ -551,13 +551,13 @@ Partial Public Class Form1
     Private Sub STBStart_Click(ByVal sender As Object, ByVal e As System.EventArgs) Handles STBStart.Click
         Dim xop As New SaveFileDialog
 
-        ' The file name is asked for only when Fest_St is set, prefilled with the last one; an
-        ' empty name cancels the start.
+        ' The file name is asked for only when Fest_St is set, prefilled with the last one; Cancel
+        ' or an empty name cancels the start.
         If General.Fest_St = True Then
             xop.FileName = General.Fmessreihe
 
             xop.Filter = "Excel files (*.CSV)|*.csv|txt files (*.txt)|*.txt|All files (*.*)|*.*"
-            xop.ShowDialog()
+            If xop.ShowDialog() <> DialogResult.OK Then Exit Sub
 
             If xop.FileName = "" Then Exit Sub
 

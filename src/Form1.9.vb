@@ -30,13 +30,13 @@ Partial Public Class Form1
             ' replaces its contents.
             Dateiname = MLMSerie.General.Fmessreihe
         Else
-            ' Only "." and ":" are removed from the current culture's short date and time. A
+            ' Only ".", "/" and ":" are removed from the current culture's short date and time. A
             ' dd.MM.yyyy date becomes ddMMyyyy and hh:mm becomes hhmm, so the name changes once
             ' per minute. A second start within the same minute reuses the name, and the file is
             ' overwritten.
             Dateiname = "C:\programdata\talsavex\PT"
             Teil = DateTime.Now.ToShortDateString()
-            Teil = Teil.Replace(".", "")
+            Teil = Teil.Replace(".", "").Replace("/", "")
             Dateiname = Dateiname & Teil
             Teil = DateTime.Now.ToShortTimeString()
             Teil = Teil.Replace(":", "")
@@ -57,7 +57,7 @@ Partial Public Class Form1
         ' 1 to 4 writes only the general lines above, with no limit row and no column row.
         Select Case MLMSerie.General.MaxCoil
             Case 1
-                Schreib = Schreib & "Grenzwert;;;" & TBALim1.Text & "%;" & TBZLim1.Text & "%;" & TBCorLim1.Text & ";" & TBPLim1.Text & "%" & vbCrLf
+                Schreib = Schreib & ";;;Grenzwert1;" & TBALim1.Text & "%;" & TBZLim1.Text & "%;" & TBCorLim1.Text & ";" & TBPLim1.Text & "%" & vbCrLf
                 Schreib = Schreib & "Zeit;Lnr;SerNo;Pass/Fail1;Area1;Zone_D1;Corona1;Phase_D1" & vbCrLf
             Case 2
                 ' The three empty leading cells shift each "GrenzwertN" label under Pass/FailN, so
@@ -81,7 +81,7 @@ Partial Public Class Form1
                 Schreib = Schreib & "Grenzwert2;" & TBALim2.Text & "%;" & TBZLim2.Text & "%;" & TBCorLim2.Text & ";" & TBPLim2.Text & "%;"
                 Schreib = Schreib & "Grenzwert3;" & TBALim3.Text & "%;" & TBZLim3.Text & "%;" & TBCorLim3.Text & ";" & TBPLim3.Text & "%;"
                 Schreib = Schreib & "Grenzwert4;" & TBALim4.Text & "%;" & TBZLim4.Text & "%;" & TBCorLim4.Text & ";" & TBPLim4.Text & "%" & vbCrLf
-                Schreib = Schreib & "Zeit;Lnr;SerNo;Pass/Fail1;Area;Zone_D1;Corona1;Phase_D1;"
+                Schreib = Schreib & "Zeit;Lnr;SerNo;Pass/Fail1;Area1;Zone_D1;Corona1;Phase_D1;"
                 Schreib = Schreib & "Pass/Fail2;Area2;Zone_D2;Corona2;Phase_D2;"
                 Schreib = Schreib & "Pass/Fail3;Area3;Zone_D3;Corona3;Phase_D3;"
                 Schreib = Schreib & "Pass/Fail4;Area4;Zone_D4;Corona4;Phase_D4" & vbCrLf

@@ -1,10 +1,10 @@
 Public Class FrSave
     ''' <summary>
-    ''' Shared by toolbar button and menu item; the form stays open until a numeric slot number is
+    ''' Shared by toolbar button and menu item; the form stays open until a slot number above 0 is
     ''' entered.
     ''' </summary>
     Private Sub TSBSpeichern_Click(sender As Object, e As EventArgs) Handles TSBSave.Click, TSMSave.Click
-        If IsNumeric(TBNr.Text) Then
+        If IsNumeric(TBNr.Text) AndAlso TBNr.Text > 0 Then
             General.RecNr = TBNr.Text
             General.FName = TBName.Text
             If General.RecNr > 0 Then

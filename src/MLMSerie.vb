@@ -258,14 +258,14 @@ ne:
     Public Function IVolt(TC As String) As String
         Dim U As String
         If TC = "" Then
-            U = Form1.Abfragen("IVOLT:VOLT?")
+            U = Form1.Abfragen("IVOLT:VOLT?").Replace(";", "")
         Else
             ' The reply is stored for the current coil with semicolons removed, and it is also
             ' what is returned.
             Devices(General.Coil).Volt = Form1.Abfragen("IVOLT:VOLT" & TC & "?").Replace(";", "")
+            U = Devices(General.Coil).Volt
         End If
 
-        U = Devices(General.Coil).Volt
         Return U
     End Function
     Public Function ReadDisplayPage() As String
@@ -283,8 +283,11 @@ ne:
         DeviceLink.SP1.DiscardInBuffer()
         Form1.Schreiben("SRATE:RATE" & kn & "?")
         ' SerialPort.ReadLine is used after the wait, so the reply must end in the port's NewLine
-        ' string, or the read blocks until it arrives.
+        ' string, or the read blocks until it arrives. Without a reply within 1500 ms nothing is
+        ' returned and Devices(kn) keeps its rate.
+        Dim WertEmpfangen As Date = DateTime.Now.AddMilliseconds(1500)
         Do Until DeviceLink.SP1.BytesToRead > 5
+            If DateTime.Now > WertEmpfangen Then Exit Function
         Loop
         r = DeviceLink.SP1.ReadLine()
         SampleRate = r

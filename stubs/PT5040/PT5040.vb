@@ -68,8 +68,8 @@ Module PT5040
         New String() {"2Coil", "AG-BG", "CG-DG", "AB-CD"},
         New String() {"3Coil", "AG-BG-CG", "AB-BC-AC"},
         New String() {"4Coil", "AG-BG-CG-DG"},
-        New String() {"3P3W", "AG-BG-CG"},
-        New String() {"3P4W", "AB-BC-AC"}}
+        New String() {"3P3W", "AB-BC-AC"},
+        New String() {"3P4W", "AG-BG-CG"}}
     Private ReadOnly Fensternamen As String() = {"AG", "BG", "CG", "DG", "AB", "BC", "AC", "CD"}
     Private ReadOnly Raten As Double() = {100000.0, 200000.0, 500000.0, 1000000.0, 2000000.0,
         5000000.0, 10000000.0, 20000000.0, 50000000.0, 100000000.0}

@@ -71,11 +71,14 @@ Public Class DiagrammTests
         DateiAntwort(Datei)
         EingabeAntwort(Spule)
         Dim r = Ui(Function()
+                       ' A standard wave of coil 4 that the file's curve leaves out.
                        f.StatusSeries04.Clear()
+                       f.StatusSeries04.Add(0, 999)
                        f.TimeWave4.Clear()
                        f.ComboBox1.SelectedIndex = -1
                        f.TBPstan.Text = "vorher"
                        f.ComboBox1.SelectedIndex = 4
+                       f.StatusSeries04.Clear()
                        Return {Punkte(f.Line1), f.Line2.Count.ToString(), f.TBPstan.Text}
                    End Function)
         Assert.Empty(NeueBoxen().Where(Function(b) b.StartsWith("unerwartet") OrElse b.StartsWith("Fehler")))

@@ -123,6 +123,8 @@ Public Class EinstellungenTests
         Ui(Sub() Klick(F.BTCur1))
         Try
             Dim l = Gesendet(Sub()
+                                 F.TBSpannung.Text = "150"
+                                 Ereignis(F.TBSpannung, "KeyDown", New KeyEventArgs(Keys.D0))
                                  Tippen("TBSpannung", "1500")
                                  Klick(F.BtVolt)
                                  Klick(F.BTIMin)
@@ -218,6 +220,11 @@ Public Class EinstellungenTests
             Assert.Contains("MWIN:TWIN AB-CD", l)
             Assert.Equal("MWIN:CWIN CD", l(l.Count - 3))
             Assert.Equal({0.1F, 12.5F, "AB", "CD"}, Ui(Function() New Object() {F.MainTableLayout.ColumnStyles(3).Width, F.MainTableLayout.ColumnStyles(2).Width, F.CBCurcoil1.Items(0), F.CBCurcoil1.Items(1)}))
+            ' Four wires test each phase against the fourth, three wires phase against phase.
+            For Each t In {"3 phase 4 wire|AG-BG-CG", "3 phase 3 wire|AB-BC-AC"}
+                Ui(Sub() Wählen(F.CBCoityp, t.Split("|"c)(0)))
+                Assert.Equal({t.Split("|"c)(1), t.Split("|"c)(1)}, {Frage("MWIN:TWIN?"), Ui(Function() String.Join("-", F.CBCurcoil1.Items.Cast(Of Object)))})
+            Next
             l = Gesendet(Sub()
                              Wählen(F.CBWorkmode, "Compare")
                              Wählen(F.CBStdMode, "Multi Std")
@@ -399,9 +406,9 @@ Public Class EinstellungenTests
         Senden("IVOLT:TIMP 3", "IVOLT:EIMP 1", "MWIN:CWIN " & Fenster(1))
     End Sub
 
-    ''' <summary>The trigger delay value goes out clamped to 0..99.9; a non-numeric value is refused with a box.</summary>
+    ''' <summary>The trigger delay value goes out clamped to 0..99.9 with a decimal point; a non-numeric value is refused with a box.</summary>
     <Theory>
-    <InlineData("150", "TRIG:DELay 99,9")>
+    <InlineData("150", "TRIG:DELay 99.9")>
     <InlineData("-3", "TRIG:DELay 0")>
     <InlineData("abc", Nothing)>
     Public Sub TriggerverzögerungZwischen0Und99Komma9(ByVal Wert As String, ByVal Erwartet As String)

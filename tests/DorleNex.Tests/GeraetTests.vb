@@ -244,15 +244,17 @@ Public Class GeraetTests
     End Sub
 
     ''' <summary>
-    ''' A slot that is no number keeps the dialog open with a hint; cancel stores nothing.
+    ''' A slot that is no number or not above 0 keeps the dialog open with a hint; cancel stores nothing.
     ''' </summary>
-    <Fact>
-    Public Sub SetupSpeichernVerlangtEineNummerOderBrichtAb()
+    <Theory>
+    <InlineData("fünf")>
+    <InlineData("0")>
+    Public Sub SetupSpeichernVerlangtEineNummerOderBrichtAb(ByVal Nr As String)
         Dim Offen As Boolean
         Dim m As Integer = Marke()
         NeueBoxen()
         Antwort(Of DorleNex.FrSave)(Sub(s)
-                                        s.TBNr.Text = "fünf"
+                                        s.TBNr.Text = Nr
                                         s.TSBSave.PerformClick()
                                         Offen = s.Visible
                                         s.TSBAbbruch.PerformClick()

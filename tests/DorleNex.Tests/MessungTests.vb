@@ -175,9 +175,16 @@ Public Class MessungTests
             ' 10 µs a sample, as at every other place that reads the rate.
             Assert.Equal(10.0, CDbl(Devices(1).Zeit_MW), 3)
             Assert.InRange(Ui(Function() f.StatusSeries01.XValues(6499)), 51191.0, 51193.0)
+            ' With a standard a coil, the coil's rate box keeps the rate.
+            Ui(Sub()
+                   f.CBStdMode.Text = "Multi Std"
+                   f.BTSTCho.PerformClick()
+               End Sub)
+            Assert.Equal("100k", Ui(Function() f.CBSamp1.Text))
             Assert.Empty(NeueBoxen())
         Finally
             Ui(Sub()
+                   f.CBStdMode.Text = "One Std"
                    f.CBSamp11.Text = "10M"
                    f.BTStStart.PerformClick()
                    f.BTSTCho.PerformClick()
@@ -188,7 +195,7 @@ Public Class MessungTests
 
     <Fact>
     Public Sub MessreiheMitStandarddateiSchreibtKopfUndJeTestEineZeile()
-        Dim Alt = {General.KurveLaden, General.CSV, CStr(General.Fest_St)}
+        Dim Alt = {General.KurveLaden, General.CSV, CStr(General.Fest_St), General.Fmessreihe}
         Dim AltT = Ui(Function() {f.TBPrüfer.Text, f.TBPrüfling.Text, f.TBBatch.Text})
         Dim Datei As String = Nothing
         Try
@@ -210,11 +217,35 @@ Public Class MessungTests
             Assert.Equal({"Prüfling :;Spule 7", "Prüfer :;Meier", "Auftrag :;A-4711"}, Z.Skip(2).Take(3))
             Assert.Equal({";1;", ";2;"}, Z.Skip(Z.Length - 2).Select(Function(s) s.Substring(s.IndexOf(";"c), 3)))
             Assert.Contains("Prüfer=Meier", IO.File.ReadAllText(ProgrammStart.IniPfad))
+            ' A short date with slashes leaves them out of the file name.
+            Dim Us = Ui(Function()
+                            Dim Kultur = Threading.Thread.CurrentThread.CurrentCulture
+                            Threading.Thread.CurrentThread.CurrentCulture = New Globalization.CultureInfo("en-US")
+                            Try
+                                f.STBStart.PerformClick()
+                                f.STBStop.PerformClick()
+                                Return f.TSSFile.Text
+                            Finally
+                                Threading.Thread.CurrentThread.CurrentCulture = Kultur
+                            End Try
+                        End Function)
+            Assert.True(IO.File.Exists(Us))
+            IO.File.Delete(Us)
+            ' With the fixed file, Cancel in its dialog starts nothing.
+            General.Fest_St = True
+            General.Fmessreihe = IO.Path.GetFullPath("reihe-alt.csv")
+            Antwort(Of Form)(Sub(d) d.Controls.OfType(Of Button).First(Function(c) c.Text = "Cancel").PerformClick())
+            Assert.False(Ui(Function()
+                                f.STBStart.PerformClick()
+                                Return f.STBStop.Enabled
+                            End Function))
+            Assert.False(IO.File.Exists(General.Fmessreihe))
             Assert.Empty(NeueBoxen())
         Finally
             General.KurveLaden = Alt(0)
             General.CSV = Alt(1)
             General.Fest_St = CBool(Alt(2))
+            General.Fmessreihe = Alt(3)
             Ui(Sub()
                    f.TBPrüfer.Text = AltT(0)
                    f.TBPrüfling.Text = AltT(1)
@@ -303,6 +334,10 @@ Public Class MessungTests
                    f.WaveWerteToolStripMenuItem.PerformClick()
                End Sub)
             Assert.Equal({"1", "MSa/s"}, Ui(Function() {f.TBWSAmp.Text, f.TBEHsam.Text}))
+            ' A test window of three coils: the device does not answer the rate of a fourth.
+            Dim Frage = Task.Run(Function() Ui(Function() SampleRate("4")))
+            Assert.True(Frage.Wait(5000))
+            Assert.Null(Frage.Result)
         Finally
             Ui(Sub()
                    f.Schreiben("SRATE:RATE" & General.Coil & " 10MSa/s")
@@ -407,6 +442,9 @@ Public Class MessungTests
             Assert.Equal(10, Z.Length)
             Assert.Equal(n, Z(7).Split(";"c).Count(Function(s) s.StartsWith("Grenzwert")))
             Assert.Equal(3 + 5 * n, Z(8).Split(";"c).Length)
+            For k As Integer = 1 To n
+                Assert.Equal(Array.IndexOf(Z(8).Split(";"c), "Pass/Fail" & k), Array.IndexOf(Z(7).Split(";"c), "Grenzwert" & k))
+            Next
             Dim Zeile = Z(9).Split(";"c)
             Assert.Equal(3 + 5 * n + 1, Zeile.Length)
             For k As Integer = 0 To n - 1
