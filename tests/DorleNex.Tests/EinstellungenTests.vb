@@ -221,9 +221,9 @@ Public Class EinstellungenTests
             Assert.Equal("MWIN:CWIN CD", l(l.Count - 3))
             Assert.Equal({0.1F, 12.5F, "AB", "CD"}, Ui(Function() New Object() {F.MainTableLayout.ColumnStyles(3).Width, F.MainTableLayout.ColumnStyles(2).Width, F.CBCurcoil1.Items(0), F.CBCurcoil1.Items(1)}))
             ' Four wires test each phase against the fourth, three wires phase against phase.
-            For Each t In {"3 phase 4 wire|AG-BG-CG", "3 phase 3 wire|AB-BC-AC"}
-                Ui(Sub() Wählen(F.CBCoityp, t.Split("|"c)(0)))
-                Assert.Equal({t.Split("|"c)(1), t.Split("|"c)(1)}, {Frage("MWIN:TWIN?"), Ui(Function() String.Join("-", F.CBCurcoil1.Items.Cast(Of Object)))})
+            For Each Fall In {({"3 phase 4 wire", "AG-BG-CG"}), ({"3 phase 3 wire", "AB-BC-AC"})}
+                Ui(Sub() Wählen(F.CBCoityp, Fall(0)))
+                Assert.Equal({Fall(1), Fall(1)}, {Frage("MWIN:TWIN?"), Ui(Function() String.Join("-", F.CBCurcoil1.Items.Cast(Of Object)))})
             Next
             l = Gesendet(Sub()
                              Wählen(F.CBWorkmode, "Compare")
