@@ -112,31 +112,31 @@ Partial Class Form1
         Me.TB1File = New TextBox()
         Me.Label37 = New Label()
         Me.MBox = New TextBox()
-        Me.ScopeButton = New Button()
+        Me.BTStOcY = New Button()
         Me.BTStOsam = New Button()
         Me.BTSTSeq = New Button()
         Me.BTStStart = New Button()
         Me.BTSTCho = New Button()
         Me.Button1 = New Button()
         Me.TableLayoutPanel6 = New TableLayoutPanel()
-        Me.MainChart = New Steema.TeeChart.TChart()
-        Me.StatusSeries01 = New Steema.TeeChart.Styles.Line()
+        Me.TCH1 = New Steema.TeeChart.TChart()
+        Me.SWave1 = New Steema.TeeChart.Styles.Line()
         Me.TimeWave1 = New Steema.TeeChart.Styles.Line()
-        Me.Chart1 = New Steema.TeeChart.TChart()
-        Me.StatusSeries02 = New Steema.TeeChart.Styles.Line()
+        Me.TCH2 = New Steema.TeeChart.TChart()
+        Me.SWave2 = New Steema.TeeChart.Styles.Line()
         Me.TimeWave2 = New Steema.TeeChart.Styles.Line()
-        Me.Chart2 = New Steema.TeeChart.TChart()
-        Me.StatusSeries03 = New Steema.TeeChart.Styles.Line()
+        Me.TCH3 = New Steema.TeeChart.TChart()
+        Me.SWave3 = New Steema.TeeChart.Styles.Line()
         Me.TimeWave3 = New Steema.TeeChart.Styles.Line()
-        Me.Chart3 = New Steema.TeeChart.TChart()
-        Me.StatusSeries04 = New Steema.TeeChart.Styles.Line()
+        Me.TCH4 = New Steema.TeeChart.TChart()
+        Me.SWave4 = New Steema.TeeChart.Styles.Line()
         Me.TimeWave4 = New Steema.TeeChart.Styles.Line()
         Me.TBMSetup = New TabPage()
         Me.MainTableLayout = New TableLayoutPanel()
         Me.LBC1 = New Label()
-        Me.ValueLabel2 = New Label()
-        Me.ValueLabel3 = New Label()
-        Me.ValueLabel4 = New Label()
+        Me.LBC2 = New Label()
+        Me.LBC3 = New Label()
+        Me.LBC4 = New Label()
         Me.Label55 = New Label()
         Me.CBComp1 = New ComboBox()
         Me.CBComp2 = New ComboBox()
@@ -239,15 +239,15 @@ Partial Class Form1
         Me.Label92 = New Label()
         Me.TBMSDelay = New TextBox()
         Me.Label105 = New Label()
-        Me.SVadjComboBox = New ComboBox()
+        Me.CBMSVadj = New ComboBox()
         Me.Label106 = New Label()
         Me.CBMSWave = New ComboBox()
         Me.Label84 = New Label()
-        Me.CorridorModeCombo = New ComboBox()
-        Me.UnitLabel11 = New Label()
-        Me.UnitLabel22 = New Label()
-        Me.UnitLabel33 = New Label()
-        Me.UnitLabel44 = New Label()
+        Me.CBCorM1 = New ComboBox()
+        Me.LBC11 = New Label()
+        Me.LBC22 = New Label()
+        Me.LBC33 = New Label()
+        Me.LBC44 = New Label()
         Me.Label107 = New Label()
         Me.TBIMP1 = New TextBox()
         Me.TBIMP2 = New TextBox()
@@ -269,10 +269,10 @@ Partial Class Form1
         Me.CBSamp3 = New ComboBox()
         Me.CBSamp4 = New ComboBox()
         Me.Label111 = New Label()
-        Me.MsBdvtComboBox = New ComboBox()
-        Me.BdvtSelectCombo2 = New ComboBox()
-        Me.BdvtSelectCombo3 = New ComboBox()
-        Me.BdvtSelectCombo4 = New ComboBox()
+        Me.CBMSBDVT1 = New ComboBox()
+        Me.CBMSBDVT2 = New ComboBox()
+        Me.CBMSBDVT3 = New ComboBox()
+        Me.CBMSBDVT4 = New ComboBox()
         Me.Label112 = New Label()
         Me.TBSVolt1 = New TextBox()
         Me.TBSVolt2 = New TextBox()
@@ -290,9 +290,9 @@ Partial Class Form1
         Me.TBMSStep4 = New TextBox()
         Me.Label54 = New Label()
         Me.TBBDVI1 = New TextBox()
-        Me.BdviInputBox2 = New TextBox()
-        Me.BdviInputBox3 = New TextBox()
-        Me.BdviInputBox4 = New TextBox()
+        Me.TBBDVI2 = New TextBox()
+        Me.TBBDVI3 = New TextBox()
+        Me.TBBDVI4 = New TextBox()
         Me.TPFunction = New TabPage()
         Me.TableLayoutPanel1 = New TableLayoutPanel()
         Me.GroupBox12 = New GroupBox()
@@ -309,7 +309,7 @@ Partial Class Form1
         Me.RBBTEST = New RadioButton()
         Me.GroupBox18 = New GroupBox()
         Me.CBSON = New CheckBox()
-        Me.BTSClaer = New Button()
+        Me.BTSClear = New Button()
         Me.BTSSave = New Button()
         Me.GroupBox4 = New GroupBox()
         Me.CBCOMP = New CheckBox()
@@ -359,7 +359,7 @@ Partial Class Form1
         Me.Label73 = New Label()
         Me.TBIVolt = New TextBox()
         Me.BTIMin = New Button()
-        Me.BZIMax = New Button()
+        Me.BTIMax = New Button()
         Me.Label75 = New Label()
         Me.Label76 = New Label()
         Me.TBISVolt = New TextBox()
@@ -892,7 +892,7 @@ Partial Class Form1
         Me.CurrentTableLayout.Controls.Add(Me.TB1File, 1, 9)
         Me.CurrentTableLayout.Controls.Add(Me.Label37, 0, 10)
         Me.CurrentTableLayout.Controls.Add(Me.MBox, 1, 10)
-        Me.CurrentTableLayout.Controls.Add(Me.ScopeButton, 0, 11)
+        Me.CurrentTableLayout.Controls.Add(Me.BTStOcY, 0, 11)
         Me.CurrentTableLayout.Controls.Add(Me.BTStOsam, 1, 11)
         Me.CurrentTableLayout.Controls.Add(Me.BTSTSeq, 0, 12)
         Me.CurrentTableLayout.Controls.Add(Me.BTStStart, 1, 12)
@@ -1140,15 +1140,15 @@ Partial Class Form1
         Me.MBox.Dock = DockStyle.Fill
         Me.MBox.Name = "MBox"
         '
-        'ScopeButton
+        'BTStOcY
         '
-        Me.ScopeButton.Dock = DockStyle.Fill
-        Me.ScopeButton.ImageKey = "Aus"
-        Me.ScopeButton.ImageList = Me.ImageList1
-        Me.ScopeButton.Name = "ScopeButton"
-        Me.ScopeButton.Tag = "OCYCL"
-        Me.ScopeButton.Text = "OCYCL"
-        Me.ScopeButton.TextImageRelation = TextImageRelation.ImageBeforeText
+        Me.BTStOcY.Dock = DockStyle.Fill
+        Me.BTStOcY.ImageKey = "Aus"
+        Me.BTStOcY.ImageList = Me.ImageList1
+        Me.BTStOcY.Name = "BTStOcY"
+        Me.BTStOcY.Tag = "OCYCL"
+        Me.BTStOcY.Text = "OCYCL"
+        Me.BTStOcY.TextImageRelation = TextImageRelation.ImageBeforeText
         '
         'BTStOsam
         '
@@ -1193,10 +1193,10 @@ Partial Class Form1
         '
         Me.TableLayoutPanel6.ColumnCount = 1
         Me.TableLayoutPanel6.ColumnStyles.Add(New ColumnStyle(SizeType.Percent, 100.0!))
-        Me.TableLayoutPanel6.Controls.Add(Me.MainChart, 0, 0)
-        Me.TableLayoutPanel6.Controls.Add(Me.Chart1, 0, 1)
-        Me.TableLayoutPanel6.Controls.Add(Me.Chart2, 0, 2)
-        Me.TableLayoutPanel6.Controls.Add(Me.Chart3, 0, 3)
+        Me.TableLayoutPanel6.Controls.Add(Me.TCH1, 0, 0)
+        Me.TableLayoutPanel6.Controls.Add(Me.TCH2, 0, 1)
+        Me.TableLayoutPanel6.Controls.Add(Me.TCH3, 0, 2)
+        Me.TableLayoutPanel6.Controls.Add(Me.TCH4, 0, 3)
         Me.TableLayoutPanel6.Dock = DockStyle.Fill
         Me.TableLayoutPanel6.Name = "TableLayoutPanel6"
         Me.TableLayoutPanel6.RowCount = 4
@@ -1205,61 +1205,61 @@ Partial Class Form1
         Me.TableLayoutPanel6.RowStyles.Add(New RowStyle(SizeType.Percent, 25.0!))
         Me.TableLayoutPanel6.RowStyles.Add(New RowStyle(SizeType.Percent, 25.0!))
         '
-        'MainChart
+        'TCH1
         '
-        Me.MainChart.Series.Add(Me.StatusSeries01)
-        Me.MainChart.Series.Add(Me.TimeWave1)
-        Me.MainChart.Dock = DockStyle.Fill
-        Me.MainChart.Name = "MainChart"
+        Me.TCH1.Series.Add(Me.SWave1)
+        Me.TCH1.Series.Add(Me.TimeWave1)
+        Me.TCH1.Dock = DockStyle.Fill
+        Me.TCH1.Name = "TCH1"
         '
-        'StatusSeries01
+        'SWave1
         '
-        Me.StatusSeries01.Color = Color.Blue
+        Me.SWave1.Color = Color.Blue
         '
         'TimeWave1
         '
         Me.TimeWave1.Color = Color.Red
         '
-        'Chart1
+        'TCH2
         '
-        Me.Chart1.Series.Add(Me.StatusSeries02)
-        Me.Chart1.Series.Add(Me.TimeWave2)
-        Me.Chart1.Dock = DockStyle.Fill
-        Me.Chart1.Name = "Chart1"
+        Me.TCH2.Series.Add(Me.SWave2)
+        Me.TCH2.Series.Add(Me.TimeWave2)
+        Me.TCH2.Dock = DockStyle.Fill
+        Me.TCH2.Name = "TCH2"
         '
-        'StatusSeries02
+        'SWave2
         '
-        Me.StatusSeries02.Color = Color.Blue
+        Me.SWave2.Color = Color.Blue
         '
         'TimeWave2
         '
         Me.TimeWave2.Color = Color.Red
         '
-        'Chart2
+        'TCH3
         '
-        Me.Chart2.Series.Add(Me.StatusSeries03)
-        Me.Chart2.Series.Add(Me.TimeWave3)
-        Me.Chart2.Dock = DockStyle.Fill
-        Me.Chart2.Name = "Chart2"
+        Me.TCH3.Series.Add(Me.SWave3)
+        Me.TCH3.Series.Add(Me.TimeWave3)
+        Me.TCH3.Dock = DockStyle.Fill
+        Me.TCH3.Name = "TCH3"
         '
-        'StatusSeries03
+        'SWave3
         '
-        Me.StatusSeries03.Color = Color.Blue
+        Me.SWave3.Color = Color.Blue
         '
         'TimeWave3
         '
         Me.TimeWave3.Color = Color.Red
         '
-        'Chart3
+        'TCH4
         '
-        Me.Chart3.Series.Add(Me.StatusSeries04)
-        Me.Chart3.Series.Add(Me.TimeWave4)
-        Me.Chart3.Dock = DockStyle.Fill
-        Me.Chart3.Name = "Chart3"
+        Me.TCH4.Series.Add(Me.SWave4)
+        Me.TCH4.Series.Add(Me.TimeWave4)
+        Me.TCH4.Dock = DockStyle.Fill
+        Me.TCH4.Name = "TCH4"
         '
-        'StatusSeries04
+        'SWave4
         '
-        Me.StatusSeries04.Color = Color.Blue
+        Me.SWave4.Color = Color.Blue
         '
         'TimeWave4
         '
@@ -1287,9 +1287,9 @@ Partial Class Form1
         Me.MainTableLayout.ColumnStyles.Add(New ColumnStyle(SizeType.Percent, 12.5!))
         Me.MainTableLayout.ColumnStyles.Add(New ColumnStyle(SizeType.Percent, 5.0!))
         Me.MainTableLayout.Controls.Add(Me.LBC1, 1, 0)
-        Me.MainTableLayout.Controls.Add(Me.ValueLabel2, 2, 0)
-        Me.MainTableLayout.Controls.Add(Me.ValueLabel3, 3, 0)
-        Me.MainTableLayout.Controls.Add(Me.ValueLabel4, 4, 0)
+        Me.MainTableLayout.Controls.Add(Me.LBC2, 2, 0)
+        Me.MainTableLayout.Controls.Add(Me.LBC3, 3, 0)
+        Me.MainTableLayout.Controls.Add(Me.LBC4, 4, 0)
         Me.MainTableLayout.Controls.Add(Me.Label55, 0, 1)
         Me.MainTableLayout.Controls.Add(Me.CBComp1, 1, 1)
         Me.MainTableLayout.Controls.Add(Me.CBComp2, 2, 1)
@@ -1392,15 +1392,15 @@ Partial Class Form1
         Me.MainTableLayout.Controls.Add(Me.Label92, 6, 8)
         Me.MainTableLayout.Controls.Add(Me.TBMSDelay, 7, 8)
         Me.MainTableLayout.Controls.Add(Me.Label105, 6, 9)
-        Me.MainTableLayout.Controls.Add(Me.SVadjComboBox, 7, 9)
+        Me.MainTableLayout.Controls.Add(Me.CBMSVadj, 7, 9)
         Me.MainTableLayout.Controls.Add(Me.Label106, 6, 10)
         Me.MainTableLayout.Controls.Add(Me.CBMSWave, 7, 10)
         Me.MainTableLayout.Controls.Add(Me.Label84, 6, 11)
-        Me.MainTableLayout.Controls.Add(Me.CorridorModeCombo, 7, 11)
-        Me.MainTableLayout.Controls.Add(Me.UnitLabel11, 7, 12)
-        Me.MainTableLayout.Controls.Add(Me.UnitLabel22, 8, 12)
-        Me.MainTableLayout.Controls.Add(Me.UnitLabel33, 9, 12)
-        Me.MainTableLayout.Controls.Add(Me.UnitLabel44, 10, 12)
+        Me.MainTableLayout.Controls.Add(Me.CBCorM1, 7, 11)
+        Me.MainTableLayout.Controls.Add(Me.LBC11, 7, 12)
+        Me.MainTableLayout.Controls.Add(Me.LBC22, 8, 12)
+        Me.MainTableLayout.Controls.Add(Me.LBC33, 9, 12)
+        Me.MainTableLayout.Controls.Add(Me.LBC44, 10, 12)
         Me.MainTableLayout.Controls.Add(Me.Label107, 6, 13)
         Me.MainTableLayout.Controls.Add(Me.TBIMP1, 7, 13)
         Me.MainTableLayout.Controls.Add(Me.TBIMP2, 8, 13)
@@ -1422,10 +1422,10 @@ Partial Class Form1
         Me.MainTableLayout.Controls.Add(Me.CBSamp3, 9, 16)
         Me.MainTableLayout.Controls.Add(Me.CBSamp4, 10, 16)
         Me.MainTableLayout.Controls.Add(Me.Label111, 6, 17)
-        Me.MainTableLayout.Controls.Add(Me.MsBdvtComboBox, 7, 17)
-        Me.MainTableLayout.Controls.Add(Me.BdvtSelectCombo2, 8, 17)
-        Me.MainTableLayout.Controls.Add(Me.BdvtSelectCombo3, 9, 17)
-        Me.MainTableLayout.Controls.Add(Me.BdvtSelectCombo4, 10, 17)
+        Me.MainTableLayout.Controls.Add(Me.CBMSBDVT1, 7, 17)
+        Me.MainTableLayout.Controls.Add(Me.CBMSBDVT2, 8, 17)
+        Me.MainTableLayout.Controls.Add(Me.CBMSBDVT3, 9, 17)
+        Me.MainTableLayout.Controls.Add(Me.CBMSBDVT4, 10, 17)
         Me.MainTableLayout.Controls.Add(Me.Label112, 6, 18)
         Me.MainTableLayout.Controls.Add(Me.TBSVolt1, 7, 18)
         Me.MainTableLayout.Controls.Add(Me.TBSVolt2, 8, 18)
@@ -1443,9 +1443,9 @@ Partial Class Form1
         Me.MainTableLayout.Controls.Add(Me.TBMSStep4, 10, 20)
         Me.MainTableLayout.Controls.Add(Me.Label54, 6, 21)
         Me.MainTableLayout.Controls.Add(Me.TBBDVI1, 7, 21)
-        Me.MainTableLayout.Controls.Add(Me.BdviInputBox2, 8, 21)
-        Me.MainTableLayout.Controls.Add(Me.BdviInputBox3, 9, 21)
-        Me.MainTableLayout.Controls.Add(Me.BdviInputBox4, 10, 21)
+        Me.MainTableLayout.Controls.Add(Me.TBBDVI2, 8, 21)
+        Me.MainTableLayout.Controls.Add(Me.TBBDVI3, 9, 21)
+        Me.MainTableLayout.Controls.Add(Me.TBBDVI4, 10, 21)
         Me.MainTableLayout.Dock = DockStyle.Fill
         Me.MainTableLayout.Name = "MainTableLayout"
         Me.MainTableLayout.RowCount = 23
@@ -1455,20 +1455,20 @@ Partial Class Form1
         Me.LBC1.Name = "LBC1"
         Me.LBC1.Text = "Coil 1"
         '
-        'ValueLabel2
+        'LBC2
         '
-        Me.ValueLabel2.Name = "ValueLabel2"
-        Me.ValueLabel2.Text = "Coil 2"
+        Me.LBC2.Name = "LBC2"
+        Me.LBC2.Text = "Coil 2"
         '
-        'ValueLabel3
+        'LBC3
         '
-        Me.ValueLabel3.Name = "ValueLabel3"
-        Me.ValueLabel3.Text = "Coil 3"
+        Me.LBC3.Name = "LBC3"
+        Me.LBC3.Text = "Coil 3"
         '
-        'ValueLabel4
+        'LBC4
         '
-        Me.ValueLabel4.Name = "ValueLabel4"
-        Me.ValueLabel4.Text = "Coil 4"
+        Me.LBC4.Name = "LBC4"
+        Me.LBC4.Text = "Coil 4"
         '
         'Label55
         '
@@ -1993,11 +1993,11 @@ Partial Class Form1
         Me.Label105.Name = "Label105"
         Me.Label105.Text = "Spannungsanpassung"
         '
-        'SVadjComboBox
+        'CBMSVadj
         '
-        Me.MainTableLayout.SetColumnSpan(Me.SVadjComboBox, 4)
-        Me.SVadjComboBox.Items.AddRange(New Object() {"On", "Off"})
-        Me.SVadjComboBox.Name = "SVadjComboBox"
+        Me.MainTableLayout.SetColumnSpan(Me.CBMSVadj, 4)
+        Me.CBMSVadj.Items.AddRange(New Object() {"On", "Off"})
+        Me.CBMSVadj.Name = "CBMSVadj"
         '
         'Label106
         '
@@ -2019,31 +2019,31 @@ Partial Class Form1
         Me.Label84.Name = "Label84"
         Me.Label84.Text = "Korridor-Modus"
         '
-        'CorridorModeCombo
+        'CBCorM1
         '
-        Me.MainTableLayout.SetColumnSpan(Me.CorridorModeCombo, 4)
-        Me.CorridorModeCombo.Items.AddRange(New Object() {"On", "Off"})
-        Me.CorridorModeCombo.Name = "CorridorModeCombo"
+        Me.MainTableLayout.SetColumnSpan(Me.CBCorM1, 4)
+        Me.CBCorM1.Items.AddRange(New Object() {"On", "Off"})
+        Me.CBCorM1.Name = "CBCorM1"
         '
-        'UnitLabel11
+        'LBC11
         '
-        Me.UnitLabel11.Name = "UnitLabel11"
-        Me.UnitLabel11.Text = "Coil 1"
+        Me.LBC11.Name = "LBC11"
+        Me.LBC11.Text = "Coil 1"
         '
-        'UnitLabel22
+        'LBC22
         '
-        Me.UnitLabel22.Name = "UnitLabel22"
-        Me.UnitLabel22.Text = "Coil 2"
+        Me.LBC22.Name = "LBC22"
+        Me.LBC22.Text = "Coil 2"
         '
-        'UnitLabel33
+        'LBC33
         '
-        Me.UnitLabel33.Name = "UnitLabel33"
-        Me.UnitLabel33.Text = "Coil 3"
+        Me.LBC33.Name = "LBC33"
+        Me.LBC33.Text = "Coil 3"
         '
-        'UnitLabel44
+        'LBC44
         '
-        Me.UnitLabel44.Name = "UnitLabel44"
-        Me.UnitLabel44.Text = "Coil 4"
+        Me.LBC44.Name = "LBC44"
+        Me.LBC44.Text = "Coil 4"
         '
         'Label107
         '
@@ -2144,25 +2144,25 @@ Partial Class Form1
         Me.Label111.Name = "Label111"
         Me.Label111.Text = "Durchschlagtest"
         '
-        'MsBdvtComboBox
+        'CBMSBDVT1
         '
-        Me.MsBdvtComboBox.Items.AddRange(New Object() {"On", "Off"})
-        Me.MsBdvtComboBox.Name = "MsBdvtComboBox"
+        Me.CBMSBDVT1.Items.AddRange(New Object() {"On", "Off"})
+        Me.CBMSBDVT1.Name = "CBMSBDVT1"
         '
-        'BdvtSelectCombo2
+        'CBMSBDVT2
         '
-        Me.BdvtSelectCombo2.Items.AddRange(New Object() {"On", "Off"})
-        Me.BdvtSelectCombo2.Name = "BdvtSelectCombo2"
+        Me.CBMSBDVT2.Items.AddRange(New Object() {"On", "Off"})
+        Me.CBMSBDVT2.Name = "CBMSBDVT2"
         '
-        'BdvtSelectCombo3
+        'CBMSBDVT3
         '
-        Me.BdvtSelectCombo3.Items.AddRange(New Object() {"On", "Off"})
-        Me.BdvtSelectCombo3.Name = "BdvtSelectCombo3"
+        Me.CBMSBDVT3.Items.AddRange(New Object() {"On", "Off"})
+        Me.CBMSBDVT3.Name = "CBMSBDVT3"
         '
-        'BdvtSelectCombo4
+        'CBMSBDVT4
         '
-        Me.BdvtSelectCombo4.Items.AddRange(New Object() {"On", "Off"})
-        Me.BdvtSelectCombo4.Name = "BdvtSelectCombo4"
+        Me.CBMSBDVT4.Items.AddRange(New Object() {"On", "Off"})
+        Me.CBMSBDVT4.Name = "CBMSBDVT4"
         '
         'Label112
         '
@@ -2244,17 +2244,17 @@ Partial Class Form1
         '
         Me.TBBDVI1.Name = "TBBDVI1"
         '
-        'BdviInputBox2
+        'TBBDVI2
         '
-        Me.BdviInputBox2.Name = "BdviInputBox2"
+        Me.TBBDVI2.Name = "TBBDVI2"
         '
-        'BdviInputBox3
+        'TBBDVI3
         '
-        Me.BdviInputBox3.Name = "BdviInputBox3"
+        Me.TBBDVI3.Name = "TBBDVI3"
         '
-        'BdviInputBox4
+        'TBBDVI4
         '
-        Me.BdviInputBox4.Name = "BdviInputBox4"
+        Me.TBBDVI4.Name = "TBBDVI4"
         '
         'TPFunction
         '
@@ -2374,7 +2374,7 @@ Partial Class Form1
         'GroupBox18
         '
         Me.GroupBox18.Controls.Add(Me.CBSON)
-        Me.GroupBox18.Controls.Add(Me.BTSClaer)
+        Me.GroupBox18.Controls.Add(Me.BTSClear)
         Me.GroupBox18.Controls.Add(Me.BTSSave)
         Me.GroupBox18.Dock = DockStyle.Fill
         Me.GroupBox18.Name = "GroupBox18"
@@ -2386,11 +2386,11 @@ Partial Class Form1
         Me.CBSON.Name = "CBSON"
         Me.CBSON.Text = "Statistik ein"
         '
-        'BTSClaer
+        'BTSClear
         '
-        Me.BTSClaer.Location = New Point(10, 50)
-        Me.BTSClaer.Name = "BTSClaer"
-        Me.BTSClaer.Text = "CLEar"
+        Me.BTSClear.Location = New Point(10, 50)
+        Me.BTSClear.Name = "BTSClear"
+        Me.BTSClear.Text = "CLEar"
         '
         'BTSSave
         '
@@ -2734,7 +2734,7 @@ Partial Class Form1
         Me.TableLayoutPanel7.Controls.Add(Me.Label73, 0, 0)
         Me.TableLayoutPanel7.Controls.Add(Me.TBIVolt, 1, 0)
         Me.TableLayoutPanel7.Controls.Add(Me.BTIMin, 2, 0)
-        Me.TableLayoutPanel7.Controls.Add(Me.BZIMax, 3, 0)
+        Me.TableLayoutPanel7.Controls.Add(Me.BTIMax, 3, 0)
         Me.TableLayoutPanel7.Controls.Add(Me.Label75, 0, 1)
         Me.TableLayoutPanel7.Controls.Add(Me.Label76, 0, 2)
         Me.TableLayoutPanel7.Controls.Add(Me.TBISVolt, 1, 2)
@@ -2770,10 +2770,10 @@ Partial Class Form1
         Me.BTIMin.Name = "BTIMin"
         Me.BTIMin.Text = "MIN"
         '
-        'BZIMax
+        'BTIMax
         '
-        Me.BZIMax.Name = "BZIMax"
-        Me.BZIMax.Text = "MAX"
+        Me.BTIMax.Name = "BTIMax"
+        Me.BTIMax.Text = "MAX"
         '
         'Label75
         '

@@ -236,7 +236,7 @@ Partial Public Class Form1
         SIVolts(General.Coil).Volt = "100"
     End Sub
 
-    Private Sub BZIMax_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles BZIMax.Click
+    Private Sub BTIMax_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles BTIMax.Click
         Schreiben("IVOLT:VOLT MAX")
         ' The text box and the stored value both take the device's maxIVolt, kept in Devices(0).
         TBIVolt.Text = Devices(0).maxIVolt
@@ -394,7 +394,7 @@ Partial Public Class Form1
         End If
     End Sub
 
-    Private Sub BTSClaer_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles BTSClaer.Click
+    Private Sub BTSClear_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles BTSClear.Click
         ' The caption becomes the command suffix after "STAT:".
         Schreiben("STAT:" & sender.text)
     End Sub

@@ -23,7 +23,7 @@ Partial Class Form1
     Friend WithEvents Label73 As Label
     Friend WithEvents TBIVolt As TextBox
     Friend WithEvents BTIMin As Button
-    Friend WithEvents BZIMax As Button
+    Friend WithEvents BTIMax As Button
     Friend WithEvents Label75 As Label
     Friend WithEvents TBISVolt As TextBox
     Friend WithEvents TBIEVolt As TextBox

@@ -10,15 +10,15 @@ Partial Class Form1
     Friend WithEvents TBTImp2 As System.Windows.Forms.TextBox
     Friend WithEvents TBTImp3 As System.Windows.Forms.TextBox
     Friend WithEvents TBTImp4 As System.Windows.Forms.TextBox
-    Friend WithEvents BdvtSelectCombo2 As System.Windows.Forms.ComboBox
-    Friend WithEvents BdvtSelectCombo3 As System.Windows.Forms.ComboBox
-    Friend WithEvents BdvtSelectCombo4 As System.Windows.Forms.ComboBox
+    Friend WithEvents CBMSBDVT2 As System.Windows.Forms.ComboBox
+    Friend WithEvents CBMSBDVT3 As System.Windows.Forms.ComboBox
+    Friend WithEvents CBMSBDVT4 As System.Windows.Forms.ComboBox
     Friend WithEvents TBSVolt2 As System.Windows.Forms.TextBox
     Friend WithEvents TBSVolt3 As System.Windows.Forms.TextBox
     Friend WithEvents TBSVolt4 As System.Windows.Forms.TextBox
-    Friend WithEvents BdviInputBox2 As System.Windows.Forms.TextBox
-    Friend WithEvents BdviInputBox3 As System.Windows.Forms.TextBox
-    Friend WithEvents BdviInputBox4 As System.Windows.Forms.TextBox
+    Friend WithEvents TBBDVI2 As System.Windows.Forms.TextBox
+    Friend WithEvents TBBDVI3 As System.Windows.Forms.TextBox
+    Friend WithEvents TBBDVI4 As System.Windows.Forms.TextBox
     Friend WithEvents TBCorEnde1 As System.Windows.Forms.TextBox
     Friend WithEvents TBCorEnde2 As System.Windows.Forms.TextBox
     Friend WithEvents TBCorEnde3 As System.Windows.Forms.TextBox

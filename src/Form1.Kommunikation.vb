@@ -358,10 +358,10 @@ Partial Public Class Form1
         Dim JI As Boolean
         Me.Cursor = Cursors.WaitCursor
         If SP1.IsOpen = True Then
-            StatusSeries01.Clear()
-            StatusSeries02.Clear()
-            StatusSeries03.Clear()
-            StatusSeries04.Clear()
+            SWave1.Clear()
+            SWave2.Clear()
+            SWave3.Clear()
+            SWave4.Clear()
 
             ' Index 0 fetches the standard of coil 1 only. Any other index fetches coils 1 to
             ' MaxCoil.
@@ -408,7 +408,7 @@ Partial Public Class Form1
                             ' gives 100.
                             If Devices(1).fak = 0 Then Devices(1).fak = Devices(1).Volt / 10
                             VoltPeak = SWaveAusw(BTY, J + 4)
-                            SWaveAnzeigen(MainChart, StatusSeries01, 5)
+                            SWaveAnzeigen(TCH1, SWave1, 5)
                             Devices(J).fak = Devices(J).Peak / Devices(J).MaxVolt
 
                             TB1Voltpeak.Text = (VoltPeak * Devices(1).fak).ToString("###0.0")
@@ -416,19 +416,19 @@ Partial Public Class Form1
                         Case 2
                             If Devices(2).fak = 0 Then Devices(2).fak = Devices(2).Volt / 10
                             VoltPeak = SWaveAusw(BTY, J + 4)
-                            SWaveAnzeigen(Chart1, StatusSeries02, 6)
+                            SWaveAnzeigen(TCH2, SWave2, 6)
                             TB2Voltpeak.Text = (VoltPeak * Devices(2).fak).ToString("###0.0")
 
                         Case 3
                             If Devices(3).fak = 0 Then Devices(3).fak = Devices(3).Volt / 10
                             VoltPeak = SWaveAusw(BTY, 7)
-                            SWaveAnzeigen(Chart2, StatusSeries03, 7)
+                            SWaveAnzeigen(TCH3, SWave3, 7)
                             TB3Voltpeak.Text = (VoltPeak * Devices(3).fak).ToString("###0.0")
 
                         Case 4
                             If Devices(4).fak = 0 Then Devices(4).fak = Devices(4).Volt / 10
                             VoltPeak = SWaveAusw(BTY, 8)
-                            SWaveAnzeigen(Chart3, StatusSeries04, 8)
+                            SWaveAnzeigen(TCH4, SWave4, 8)
                             TB4VoltPeak.Text = (VoltPeak * Devices(4).fak).ToString("###0.0")
 
                     End Select

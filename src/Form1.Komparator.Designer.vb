@@ -1,13 +1,13 @@
 Partial Class Form1
     Inherits System.Windows.Forms.Form
 
-    Friend WithEvents ValueLabel2 As System.Windows.Forms.Label
-    Friend WithEvents ValueLabel3 As System.Windows.Forms.Label
-    Friend WithEvents ValueLabel4 As System.Windows.Forms.Label
-    Friend WithEvents UnitLabel11 As System.Windows.Forms.Label
-    Friend WithEvents UnitLabel22 As System.Windows.Forms.Label
-    Friend WithEvents UnitLabel33 As System.Windows.Forms.Label
-    Friend WithEvents UnitLabel44 As System.Windows.Forms.Label
+    Friend WithEvents LBC2 As System.Windows.Forms.Label
+    Friend WithEvents LBC3 As System.Windows.Forms.Label
+    Friend WithEvents LBC4 As System.Windows.Forms.Label
+    Friend WithEvents LBC11 As System.Windows.Forms.Label
+    Friend WithEvents LBC22 As System.Windows.Forms.Label
+    Friend WithEvents LBC33 As System.Windows.Forms.Label
+    Friend WithEvents LBC44 As System.Windows.Forms.Label
     Friend WithEvents TBAStart2 As System.Windows.Forms.TextBox
     Friend WithEvents TBAStart3 As System.Windows.Forms.TextBox
     Friend WithEvents TBAStart4 As System.Windows.Forms.TextBox
@@ -28,7 +28,7 @@ Partial Class Form1
     Friend WithEvents TBPPos4 As System.Windows.Forms.TextBox
     Friend WithEvents Label84 As System.Windows.Forms.Label
     Friend WithEvents Label88 As System.Windows.Forms.Label
-    Friend WithEvents CorridorModeCombo As System.Windows.Forms.ComboBox
+    Friend WithEvents CBCorM1 As System.Windows.Forms.ComboBox
     Friend WithEvents CBComp2 As System.Windows.Forms.ComboBox
     Friend WithEvents CBComp3 As System.Windows.Forms.ComboBox
     Friend WithEvents CBComp4 As System.Windows.Forms.ComboBox

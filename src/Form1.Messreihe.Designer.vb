@@ -22,17 +22,17 @@ Partial Class Form1
     Friend WithEvents ToolStripSeparator3 As ToolStripSeparator
     Friend WithEvents TSSFile As ToolStripStatusLabel
     Friend WithEvents ToolTip1 As ToolTip
-    Friend WithEvents MainChart As Steema.TeeChart.TChart
-    Friend WithEvents Chart1 As Steema.TeeChart.TChart
-    Friend WithEvents Chart2 As Steema.TeeChart.TChart
-    Friend WithEvents Chart3 As Steema.TeeChart.TChart
+    Friend WithEvents TCH1 As Steema.TeeChart.TChart
+    Friend WithEvents TCH2 As Steema.TeeChart.TChart
+    Friend WithEvents TCH3 As Steema.TeeChart.TChart
+    Friend WithEvents TCH4 As Steema.TeeChart.TChart
     Friend WithEvents TimeWave2 As Steema.TeeChart.Styles.Line
-    Friend WithEvents StatusSeries02 As Steema.TeeChart.Styles.Line
-    Friend WithEvents StatusSeries03 As Steema.TeeChart.Styles.Line
+    Friend WithEvents SWave2 As Steema.TeeChart.Styles.Line
+    Friend WithEvents SWave3 As Steema.TeeChart.Styles.Line
     Friend WithEvents TimeWave3 As Steema.TeeChart.Styles.Line
-    Friend WithEvents StatusSeries04 As Steema.TeeChart.Styles.Line
+    Friend WithEvents SWave4 As Steema.TeeChart.Styles.Line
     Friend WithEvents TimeWave4 As Steema.TeeChart.Styles.Line
-    Friend WithEvents StatusSeries01 As Steema.TeeChart.Styles.Line
+    Friend WithEvents SWave1 As Steema.TeeChart.Styles.Line
     Friend WithEvents TimeWave1 As Steema.TeeChart.Styles.Line
     Friend WithEvents HilfeToolStripMenuItem As ToolStripMenuItem
     Friend WithEvents TSAnleitung As ToolStripMenuItem

@@ -105,11 +105,11 @@ Partial Public Class Form1
 
     End Sub
 
-    Private Sub CBCorM1_SelectedIndexChanged(sender As Object, e As EventArgs) Handles CorridorModeCombo.SelectedIndexChanged
+    Private Sub CBCorM1_SelectedIndexChanged(sender As Object, e As EventArgs) Handles CBCorM1.SelectedIndexChanged
 
     End Sub
 
-    Private Sub TChart2_Click(sender As Object, e As EventArgs) Handles MainChart.Click
+    Private Sub TCH1_Click(sender As Object, e As EventArgs) Handles TCH1.Click
 
     End Sub
 
@@ -139,9 +139,9 @@ Partial Public Class Form1
                 Me.CBCurcoil1.SelectedIndex = 0
                 Schreiben("MWIN:CWIN " & Me.CBCurcoil1.Items(MLMSerie.General.Coil - 1))
                 LBC1.BackColor = Color.Red
-                ValueLabel2.BackColor = Color.LightGray
-                ValueLabel3.BackColor = Color.LightGray
-                ValueLabel4.BackColor = Color.LightGray
+                LBC2.BackColor = Color.LightGray
+                LBC3.BackColor = Color.LightGray
+                LBC4.BackColor = Color.LightGray
             End If
         End If
     End Sub
@@ -150,45 +150,45 @@ Partial Public Class Form1
     ''' Same sequence as LBC1_Click for coil 2. All four handlers must set the colors so that
     ''' exactly one label is red.
     ''' </summary>
-    Private Sub LBC2_Click(sender As Object, e As EventArgs) Handles ValueLabel2.Click
+    Private Sub LBC2_Click(sender As Object, e As EventArgs) Handles LBC2.Click
         If Geladen Then
             If Ändern Then
                 MLMSerie.General.Coil = 2
                 Me.CBCurcoil1.SelectedIndex = 1
                 Schreiben("MWIN:CWIN " & Me.CBCurcoil1.Items(MLMSerie.General.Coil - 1))
                 LBC1.BackColor = Color.LightGray
-                ValueLabel2.BackColor = Color.Red
-                ValueLabel3.BackColor = Color.LightGray
-                ValueLabel4.BackColor = Color.LightGray
+                LBC2.BackColor = Color.Red
+                LBC3.BackColor = Color.LightGray
+                LBC4.BackColor = Color.LightGray
 
             End If
         End If
     End Sub
 
-    Private Sub LBC3_Click(sender As Object, e As EventArgs) Handles ValueLabel3.Click
+    Private Sub LBC3_Click(sender As Object, e As EventArgs) Handles LBC3.Click
         If Geladen Then
             If Ändern Then
                 MLMSerie.General.Coil = 3
                 Me.CBCurcoil1.SelectedIndex = 2
                 Schreiben("MWIN:CWIN " & Me.CBCurcoil1.Items(MLMSerie.General.Coil - 1))
                 LBC1.BackColor = Color.LightGray
-                ValueLabel2.BackColor = Color.LightGray
-                ValueLabel3.BackColor = Color.Red
-                ValueLabel4.BackColor = Color.LightGray
+                LBC2.BackColor = Color.LightGray
+                LBC3.BackColor = Color.Red
+                LBC4.BackColor = Color.LightGray
             End If
         End If
     End Sub
 
-    Private Sub LBC4_Click(sender As Object, e As EventArgs) Handles ValueLabel4.Click
+    Private Sub LBC4_Click(sender As Object, e As EventArgs) Handles LBC4.Click
         If Geladen Then
             If Ändern = True Then
                 MLMSerie.General.Coil = 4
                 Me.CBCurcoil1.SelectedIndex = 3
                 Schreiben("MWIN:CWIN " & Me.CBCurcoil1.Items(MLMSerie.General.Coil - 1))
                 LBC1.BackColor = Color.LightGray
-                ValueLabel2.BackColor = Color.LightGray
-                ValueLabel3.BackColor = Color.LightGray
-                ValueLabel4.BackColor = Color.Red
+                LBC2.BackColor = Color.LightGray
+                LBC3.BackColor = Color.LightGray
+                LBC4.BackColor = Color.Red
             End If
         End If
     End Sub

@@ -7,7 +7,7 @@ Partial Class Form1
     Friend WithEvents TBIMP1 As TextBox
     Friend WithEvents TBTImp1 As TextBox
     Friend WithEvents CBSamp1 As ComboBox
-    Friend WithEvents MsBdvtComboBox As ComboBox
+    Friend WithEvents CBMSBDVT1 As ComboBox
     Friend WithEvents TBSVolt1 As TextBox
     Friend WithEvents CBComp1 As ComboBox
     Friend WithEvents TBAStart1 As TextBox
@@ -20,7 +20,7 @@ Partial Class Form1
     Friend WithEvents Label93 As Label
     Friend WithEvents Label92 As Label
     Friend WithEvents TBMSEImp1 As TextBox
-    Friend WithEvents SVadjComboBox As ComboBox
+    Friend WithEvents CBMSVadj As ComboBox
     Friend WithEvents CBMSWave As ComboBox
     Friend WithEvents TBBDVI1 As TextBox
     Friend WithEvents TBSEnd1 As TextBox
@@ -42,7 +42,7 @@ Partial Class Form1
     Friend WithEvents CurrentTableLayout As TableLayoutPanel
     Friend WithEvents Label6 As Label
     Friend WithEvents Button1 As Button
-    Friend WithEvents ScopeButton As Button
+    Friend WithEvents BTStOcY As Button
     Friend WithEvents BTStOsam As Button
     Friend WithEvents BTSTSeq As Button
     Friend WithEvents BTStStart As Button

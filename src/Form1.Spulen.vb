@@ -133,13 +133,13 @@ Partial Public Class Form1
                 Devices(4).WinText = BTCur4.Text
         End Select
         LBC1.Text = Devices(1).WinText
-        ValueLabel2.Text = Devices(2).WinText
-        ValueLabel3.Text = Devices(3).WinText
-        ValueLabel4.Text = Devices(4).WinText
-        UnitLabel11.Text = Devices(1).WinText
-        UnitLabel22.Text = Devices(2).WinText
-        UnitLabel33.Text = Devices(3).WinText
-        UnitLabel44.Text = Devices(4).WinText
+        LBC2.Text = Devices(2).WinText
+        LBC3.Text = Devices(3).WinText
+        LBC4.Text = Devices(4).WinText
+        LBC11.Text = Devices(1).WinText
+        LBC22.Text = Devices(2).WinText
+        LBC33.Text = Devices(3).WinText
+        LBC44.Text = Devices(4).WinText
     End Sub
     Private Sub CBCompmode_SelectedIndexChanged(ByVal sender As Object, ByVal e As System.EventArgs) Handles CBComMode1.SelectedIndexChanged
         If Geladen Then
@@ -288,22 +288,22 @@ Partial Public Class Form1
 
                 Case 0
                     ua = SWaveAusw(w, 1)
-                    SWaveAnzeigen(MainChart, TimeWave1, 1)
+                    SWaveAnzeigen(TCH1, TimeWave1, 1)
 
                     TB1Testpeak.text = ua.ToString("###0.0")
                 Case 1
                     ua = SWaveAusw(w, 2)
-                    SWaveAnzeigen(Chart1, TimeWave2, 2)
+                    SWaveAnzeigen(TCH2, TimeWave2, 2)
 
                     TB2Testpeak.text = ua.ToString("###0.0")
                 Case 2
                     ua = SWaveAusw(w, 3)
-                    SWaveAnzeigen(Chart2, TimeWave3, 3)
+                    SWaveAnzeigen(TCH3, TimeWave3, 3)
 
                     TB3Testpeak.text = ua.ToString("###0.0")
                 Case 3
                     ua = SWaveAusw(w, 4)
-                    SWaveAnzeigen(Chart3, TimeWave4, 4)
+                    SWaveAnzeigen(TCH4, TimeWave4, 4)
 
                     TB4Testpeak.text = ua.ToString("###0.0")
             End Select
@@ -314,7 +314,7 @@ Partial Public Class Form1
 
     End Sub
 
-    Private Sub TCH0_DoubleClick(ByVal sender As Object, ByVal e As System.EventArgs) Handles MainChart.DoubleClick, Chart1.DoubleClick, Chart2.DoubleClick, Chart3.DoubleClick
+    Private Sub TCH_DoubleClick(ByVal sender As Object, ByVal e As System.EventArgs) Handles TCH1.DoubleClick, TCH2.DoubleClick, TCH3.DoubleClick, TCH4.DoubleClick
         ' Late-bound call opens the TeeChart editor of whichever chart was double-clicked.
         sender.ShowEditor()
     End Sub
@@ -325,29 +325,29 @@ Partial Public Class Form1
 
         Select Case ComboBox1.SelectedIndex
             Case 0
-                For i = 0 To (StatusSeries01.Count - 1)
-                    Line1.Add(StatusSeries01.XValues(i), StatusSeries01.YValues(i))
+                For i = 0 To (SWave1.Count - 1)
+                    Line1.Add(SWave1.XValues(i), SWave1.YValues(i))
                 Next
                 For i = 0 To TimeWave1.Count - 1
                     Line2.Add(TimeWave1.XValues(i), TimeWave1.YValues(i))
                 Next
             Case 1
-                For i = 0 To (StatusSeries02.Count - 1)
-                    Line1.Add(StatusSeries02.XValues(i), StatusSeries02.YValues(i))
+                For i = 0 To (SWave2.Count - 1)
+                    Line1.Add(SWave2.XValues(i), SWave2.YValues(i))
                 Next
                 For i = 0 To TimeWave2.Count - 1
                     Line2.Add(TimeWave2.XValues(i), TimeWave2.YValues(i))
                 Next
             Case 2
-                For i = 0 To (StatusSeries03.Count - 1)
-                    Line1.Add(StatusSeries03.XValues(i), StatusSeries03.YValues(i))
+                For i = 0 To (SWave3.Count - 1)
+                    Line1.Add(SWave3.XValues(i), SWave3.YValues(i))
                 Next
                 For i = 0 To TimeWave3.Count - 1
                     Line2.Add(TimeWave3.XValues(i), TimeWave3.YValues(i))
                 Next
             Case 3
-                For i = 0 To (StatusSeries04.Count - 1)
-                    Line1.Add(StatusSeries04.XValues(i), StatusSeries04.YValues(i))
+                For i = 0 To (SWave4.Count - 1)
+                    Line1.Add(SWave4.XValues(i), SWave4.YValues(i))
 
                 Next
                 For i = 0 To TimeWave4.Count - 1
@@ -403,8 +403,8 @@ Partial Public Class Form1
                     Next
                 Else
                     ' A cancelled dialog shows coil 4's waves, each with its own points.
-                    For i = 0 To (StatusSeries04.Count - 1)
-                        Line1.Add(StatusSeries04.XValues(i), StatusSeries04.YValues(i))
+                    For i = 0 To (SWave4.Count - 1)
+                        Line1.Add(SWave4.XValues(i), SWave4.YValues(i))
                         If i < TimeWave4.Count Then Line2.Add(TimeWave4.XValues(i), TimeWave4.YValues(i))
 
                     Next
@@ -478,28 +478,28 @@ Partial Public Class Form1
                 ch = TimeWave4
                 i = 4
             Case "TSMSTW1"
-                StatusSeries01.Clear()
+                SWave1.Clear()
                 General.Coil = 1
                 s = "FETC:SWAVE?"
-                ch = StatusSeries01
+                ch = SWave1
                 i = 5
             Case "TSMSTW2"
-                StatusSeries02.Clear()
+                SWave2.Clear()
                 General.Coil = 2
                 s = "FETC:SWAVE?"
-                ch = StatusSeries02
+                ch = SWave2
                 i = 6
             Case "TSMSTW3"
-                StatusSeries03.Clear()
+                SWave3.Clear()
                 General.Coil = 3
                 s = "FETC:SWAVE?"
-                ch = StatusSeries03
+                ch = SWave3
                 i = 7
             Case "TSMSTW4"
-                StatusSeries04.Clear()
+                SWave4.Clear()
                 General.Coil = 4
                 s = "FETC:SWAVE?"
-                ch = StatusSeries04
+                ch = SWave4
                 i = 8
         End Select
 
@@ -527,22 +527,22 @@ Partial Public Class Form1
             Case 1
                 Devices(1).Volt = IVolt("1")
                 ua = SWaveAusw(w, i)
-                SWaveAnzeigen(MainChart, ch, i)
+                SWaveAnzeigen(TCH1, ch, i)
                 TB1Voltpeak.Text = ua.ToString("###0.0")
             Case 2
                 Devices(2).Volt = IVolt("2")
                 ua = SWaveAusw(w, i)
-                SWaveAnzeigen(Chart1, ch, i)
+                SWaveAnzeigen(TCH2, ch, i)
                 TB2Voltpeak.Text = ua.ToString("###0.0")
             Case 3
                 Devices(3).Volt = IVolt("3")
                 ua = SWaveAusw(w, i)
-                SWaveAnzeigen(Chart2, ch, i)
+                SWaveAnzeigen(TCH3, ch, i)
                 TB3Voltpeak.Text = ua.ToString("###0.0")
             Case 4
                 Devices(4).Volt = IVolt("4")
                 ua = SWaveAusw(w, i)
-                SWaveAnzeigen(Chart3, ch, i)
+                SWaveAnzeigen(TCH4, ch, i)
                 TB4Testpeak.Text = ua.ToString("###0.0")
         End Select
         Cursor = Cursors.Default

@@ -196,7 +196,7 @@ Partial Public Class Form1
     ''' The button Tag holds the mode keyword and is sent unchanged. Only the three listed tags
     ''' update the Ein/Aus images.
     ''' </summary>
-    Private Sub BTStOcY_Click(ByVal sender As Object, ByVal e As System.EventArgs) Handles ScopeButton.Click, _
+    Private Sub BTStOcY_Click(ByVal sender As Object, ByVal e As System.EventArgs) Handles BTStOcY.Click, _
         BTStOsam.Click, _
         BTSTSeq.Click
 
@@ -208,18 +208,18 @@ Partial Public Class Form1
         Select Case sender.tag
 
             Case "OCYCL"
-                ScopeButton.ImageKey = "Ein"
+                BTStOcY.ImageKey = "Ein"
                 BTSTSeq.ImageKey = "Aus"
                 BTStOsam.ImageKey = "Aus"
 
             Case "OSAMP"
                 BTStOsam.ImageKey = "Ein"
                 BTSTSeq.ImageKey = "Aus"
-                ScopeButton.ImageKey = "Aus"
+                BTStOcY.ImageKey = "Aus"
 
             Case "SCYCL"
                 BTSTSeq.ImageKey = "Ein"
-                ScopeButton.ImageKey = "Aus"
+                BTStOcY.ImageKey = "Aus"
                 BTStOsam.ImageKey = "Aus"
         End Select
 
@@ -346,10 +346,10 @@ Partial Public Class Form1
             If Devices(General.Coil).fak = 0 Then
                 Devices(General.Coil).fak = Devices(General.Coil).Volt / P1V
             End If
-            SWaveAnzeigen(Chart1, StatusSeries01, General.Coil + 4)
-            SWaveAnzeigen(Chart1, StatusSeries02, General.Coil + 4)
-            SWaveAnzeigen(Chart1, StatusSeries03, General.Coil + 4)
-            SWaveAnzeigen(Chart1, StatusSeries04, General.Coil + 4)
+            SWaveAnzeigen(TCH2, SWave1, General.Coil + 4)
+            SWaveAnzeigen(TCH2, SWave2, General.Coil + 4)
+            SWaveAnzeigen(TCH2, SWave3, General.Coil + 4)
+            SWaveAnzeigen(TCH2, SWave4, General.Coil + 4)
 
             TB1Voltpeak.Text = ""
 
@@ -389,7 +389,7 @@ Partial Public Class Form1
                     If Devices(General.Coil).fak = 0 Then
                         Devices(General.Coil).fak = Devices(General.Coil).Volt / P1V
                     End If
-                    SWaveAnzeigen(Chart1, StatusSeries01, 5)
+                    SWaveAnzeigen(TCH2, SWave1, 5)
                     TB1Voltpeak.Text = P1V
 
                 Case 2
@@ -398,7 +398,7 @@ Partial Public Class Form1
                     If Devices(General.Coil).fak = 0 Then
                         Devices(General.Coil).fak = Devices(General.Coil).Volt / P1V
                     End If
-                    SWaveAnzeigen(Chart1, StatusSeries02, 6)
+                    SWaveAnzeigen(TCH2, SWave2, 6)
                     TB2Voltpeak.Text = P1V
 
                 Case 3
@@ -407,7 +407,7 @@ Partial Public Class Form1
                     If Devices(General.Coil).fak = 0 Then
                         Devices(General.Coil).fak = Devices(General.Coil).Volt / P1V
                     End If
-                    SWaveAnzeigen(Chart1, StatusSeries03, 7)
+                    SWaveAnzeigen(TCH2, SWave3, 7)
                     TB3Voltpeak.Text = P1V
 
                 Case 4
@@ -416,7 +416,7 @@ Partial Public Class Form1
                     If Devices(General.Coil).fak = 0 Then
                         Devices(General.Coil).fak = Devices(General.Coil).Volt / P1V
                     End If
-                    SWaveAnzeigen(Chart1, StatusSeries04, 8)
+                    SWaveAnzeigen(TCH2, SWave4, 8)
                     TB4VoltPeak.Text = P1V
 
             End Select

@@ -132,10 +132,10 @@ Partial Public Class Form1
         End If
         Line1.Clear()
         Line2.Clear()
-        StatusSeries01.Clear()
-        StatusSeries02.Clear()
-        StatusSeries03.Clear()
-        StatusSeries04.Clear()
+        SWave1.Clear()
+        SWave2.Clear()
+        SWave3.Clear()
+        SWave4.Clear()
         TimeWave1.Clear()
         TimeWave2.Clear()
         TimeWave3.Clear()
@@ -185,18 +185,18 @@ Partial Public Class Form1
                 MainTableLayout.ColumnStyles(10).Width = 0.1
                 MainTableLayout.ColumnStyles(11).Width = 72
 
-                StatusSeries02.Visible = False
+                SWave2.Visible = False
                 TimeWave2.Visible = False
-                StatusSeries03.Visible = False
+                SWave3.Visible = False
                 TimeWave3.Visible = False
-                StatusSeries04.Visible = False
+                SWave4.Visible = False
                 TimeWave4.Visible = False
                 CurrentTableLayout.ColumnStyles(2).Width = 0.1
                 CurrentTableLayout.ColumnStyles(3).Width = 0.1
                 CurrentTableLayout.ColumnStyles(4).Width = 0.1
-                Chart1.Visible = False
-                Chart2.Visible = False
-                Chart3.Visible = False
+                TCH2.Visible = False
+                TCH3.Visible = False
+                TCH4.Visible = False
             Case "2COIL", "TWO COIL"
                 General.MaxCoil = 2
                 MainTableLayout.ColumnStyles(2).Width = 12.5
@@ -208,18 +208,18 @@ Partial Public Class Form1
                 MainTableLayout.ColumnStyles(10).Width = 0.1
 
                 MainTableLayout.ColumnStyles(11).Width = 47
-                StatusSeries02.Visible = True
+                SWave2.Visible = True
                 TimeWave2.Visible = True
-                StatusSeries03.Visible = False
+                SWave3.Visible = False
                 TimeWave3.Visible = False
-                StatusSeries04.Visible = False
+                SWave4.Visible = False
                 TimeWave4.Visible = False
                 CurrentTableLayout.ColumnStyles(2).Width = 120
                 CurrentTableLayout.ColumnStyles(3).Width = 0.1
                 CurrentTableLayout.ColumnStyles(4).Width = 0.1
-                Chart1.Visible = True
-                Chart2.Visible = False
-                Chart3.Visible = False
+                TCH2.Visible = True
+                TCH3.Visible = False
+                TCH4.Visible = False
             Case "3COIL", "THREE COIL"
                 General.MaxCoil = 3
                 MainTableLayout.ColumnStyles(2).Width = 12.5
@@ -231,18 +231,18 @@ Partial Public Class Form1
                 MainTableLayout.ColumnStyles(10).Width = 0.1
 
                 MainTableLayout.ColumnStyles(11).Width = 22
-                StatusSeries02.Visible = True
+                SWave2.Visible = True
                 TimeWave2.Visible = True
-                StatusSeries03.Visible = True
+                SWave3.Visible = True
                 TimeWave3.Visible = True
-                StatusSeries04.Visible = False
+                SWave4.Visible = False
                 TimeWave4.Visible = False
                 CurrentTableLayout.ColumnStyles(2).Width = 120
                 CurrentTableLayout.ColumnStyles(3).Width = 120
                 CurrentTableLayout.ColumnStyles(4).Width = 0.1
-                Chart1.Visible = True
-                Chart2.Visible = True
-                Chart3.Visible = False
+                TCH2.Visible = True
+                TCH3.Visible = True
+                TCH4.Visible = False
             Case "4COIL", "FOUR COIL"
                 General.MaxCoil = 4
                 MainTableLayout.ColumnStyles(2).Width = 12.5
@@ -254,18 +254,18 @@ Partial Public Class Form1
                 MainTableLayout.ColumnStyles(10).Width = 12.5
 
                 MainTableLayout.ColumnStyles(11).Width = 5
-                StatusSeries02.Visible = True
+                SWave2.Visible = True
                 TimeWave2.Visible = True
-                StatusSeries03.Visible = True
+                SWave3.Visible = True
                 TimeWave3.Visible = True
-                StatusSeries04.Visible = True
+                SWave4.Visible = True
                 TimeWave4.Visible = True
                 CurrentTableLayout.ColumnStyles(2).Width = 120
                 CurrentTableLayout.ColumnStyles(3).Width = 120
                 CurrentTableLayout.ColumnStyles(4).Width = 120
-                Chart1.Visible = True
-                Chart2.Visible = True
-                Chart3.Visible = True
+                TCH2.Visible = True
+                TCH3.Visible = True
+                TCH4.Visible = True
             Case "3P3W", "3 PHASE 3 WIRE"
                 General.MaxCoil = 3
                 MainTableLayout.ColumnStyles(2).Width = 12.5
@@ -277,18 +277,18 @@ Partial Public Class Form1
                 MainTableLayout.ColumnStyles(10).Width = 0.1
 
                 MainTableLayout.ColumnStyles(11).Width = 22
-                StatusSeries02.Visible = True
+                SWave2.Visible = True
                 TimeWave2.Visible = True
-                StatusSeries03.Visible = True
+                SWave3.Visible = True
                 TimeWave3.Visible = True
-                StatusSeries04.Visible = False
+                SWave4.Visible = False
                 TimeWave4.Visible = False
                 CurrentTableLayout.ColumnStyles(2).Width = 120
                 CurrentTableLayout.ColumnStyles(3).Width = 120
                 CurrentTableLayout.ColumnStyles(4).Width = 0.1
-                Chart1.Visible = True
-                Chart2.Visible = True
-                Chart3.Visible = False
+                TCH2.Visible = True
+                TCH3.Visible = True
+                TCH4.Visible = False
             Case "3P4W", "3 PHASE 4 WIRE"
                 General.MaxCoil = 3
                 MainTableLayout.ColumnStyles(2).Width = 12.5
@@ -300,18 +300,18 @@ Partial Public Class Form1
                 MainTableLayout.ColumnStyles(10).Width = 0.1
 
                 MainTableLayout.ColumnStyles(11).Width = 5
-                StatusSeries02.Visible = True
+                SWave2.Visible = True
                 TimeWave2.Visible = True
-                StatusSeries03.Visible = True
+                SWave3.Visible = True
                 TimeWave3.Visible = True
-                StatusSeries04.Visible = True
+                SWave4.Visible = True
                 TimeWave4.Visible = True
                 CurrentTableLayout.ColumnStyles(2).Width = 120
                 CurrentTableLayout.ColumnStyles(3).Width = 120
                 CurrentTableLayout.ColumnStyles(4).Width = 0.1
-                Chart1.Visible = True
-                Chart2.Visible = True
-                Chart3.Visible = False
+                TCH2.Visible = True
+                TCH3.Visible = True
+                TCH4.Visible = False
             Case Else
                 General.MaxCoil = 0
 

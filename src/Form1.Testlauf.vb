@@ -78,7 +78,7 @@ Partial Public Class Form1
     End Sub
 
     Private Sub AlleEintragen()
-        SVadjComboBox.Text = SIVolts(0).VAdj
+        CBMSVadj.Text = SIVolts(0).VAdj
         TBMSDelay.Text = SIVolts(0).DLTime.Replace(";", "")
         CBCoityp.Text = Devices(0).Wtype
         CBStdMode.Text = Devices(0).StdMode
@@ -312,8 +312,8 @@ Partial Public Class Form1
         ' with MWIN:CWIN before its curve is fetched, ending on coil 1.
         Select Case General.MaxCoil
             Case 1
-                Kurvenladen(1, arr1, MainChart, TimeWave1)
-                KLadenundAuswerten(1, arr1, MainChart, TimeWave1)
+                Kurvenladen(1, arr1, TCH1, TimeWave1)
+                KLadenundAuswerten(1, arr1, TCH1, TimeWave1)
                 TB1Testpeak.Text = Devices(1).Peak
 
                 MesZuArea(Comperators(1), TB1Area)
@@ -321,8 +321,8 @@ Partial Public Class Form1
                 MesZuZoneD(Comperators(1), TB1Zone)
                 MesZuPhaseDiff(Comperators(1), TB1Phase)
             Case 2
-                Kurvenladen(2, arr1, Chart1, TimeWave2)
-                KLadenundAuswerten(2, arr2, Chart1, TimeWave2)
+                Kurvenladen(2, arr1, TCH2, TimeWave2)
+                KLadenundAuswerten(2, arr2, TCH2, TimeWave2)
                 TB2Testpeak.Text = Devices(2).Peak
                 General.Coil = 2
 
@@ -333,8 +333,8 @@ Partial Public Class Form1
                 Me.Refresh()
 
                 Schreiben("MWIN:CWIN " & Devices(1).WinText)
-                Kurvenladen(1, arr1, MainChart, TimeWave1)
-                KLadenundAuswerten(1, arr1, MainChart, TimeWave1)
+                Kurvenladen(1, arr1, TCH1, TimeWave1)
+                KLadenundAuswerten(1, arr1, TCH1, TimeWave1)
                 TB1Testpeak.Text = Devices(1).Peak
                 General.Coil = 1
 
@@ -344,8 +344,8 @@ Partial Public Class Form1
                 MesZuPhaseDiff(Comperators(1), TB1Phase)
                 Me.Refresh()
             Case 3
-                Kurvenladen(3, arr1, Chart2, TimeWave3)
-                KLadenundAuswerten(3, arr3, Chart2, TimeWave3)
+                Kurvenladen(3, arr1, TCH3, TimeWave3)
+                KLadenundAuswerten(3, arr3, TCH3, TimeWave3)
                 General.Coil = 3
                 TB3Testpeak.Text = Devices(3).Peak
 
@@ -356,8 +356,8 @@ Partial Public Class Form1
                 Me.Refresh()
 
                 Schreiben("MWIN:CWIN " & Devices(2).WinText)
-                Kurvenladen(2, arr1, Chart1, TimeWave2)
-                KLadenundAuswerten(2, arr2, Chart1, TimeWave2)
+                Kurvenladen(2, arr1, TCH2, TimeWave2)
+                KLadenundAuswerten(2, arr2, TCH2, TimeWave2)
                 TB2Testpeak.Text = Devices(2).Peak
                 General.Coil = 2
 
@@ -368,8 +368,8 @@ Partial Public Class Form1
                 Me.Refresh()
 
                 Schreiben("MWIN:CWIN " & Devices(1).WinText)
-                Kurvenladen(1, arr1, MainChart, TimeWave1)
-                KLadenundAuswerten(1, arr1, MainChart, TimeWave1)
+                Kurvenladen(1, arr1, TCH1, TimeWave1)
+                KLadenundAuswerten(1, arr1, TCH1, TimeWave1)
                 TB1Testpeak.Text = Devices(1).Peak
                 General.Coil = 1
 
@@ -379,8 +379,8 @@ Partial Public Class Form1
                 MesZuPhaseDiff(Comperators(1), TB1Phase)
                 Me.Refresh()
             Case 4
-                Kurvenladen(4, arr1, Chart3, TimeWave4)
-                KLadenundAuswerten(4, arr4, Chart3, TimeWave4)
+                Kurvenladen(4, arr1, TCH4, TimeWave4)
+                KLadenundAuswerten(4, arr4, TCH4, TimeWave4)
                 General.Coil = 4
                 TB4Testpeak.Text = Devices(4).Peak
 
@@ -390,8 +390,8 @@ Partial Public Class Form1
                 MesZuPhaseDiff(Comperators(4), TB4Phase)
                 Me.Refresh()
                 Schreiben("MWIN:CWIN " & Devices(3).WinText)
-                Kurvenladen(3, arr1, Chart2, TimeWave3)
-                KLadenundAuswerten(3, arr3, Chart2, TimeWave3)
+                Kurvenladen(3, arr1, TCH3, TimeWave3)
+                KLadenundAuswerten(3, arr3, TCH3, TimeWave3)
 
                 General.Coil = 3
                 TB3Testpeak.Text = Devices(3).Peak
@@ -402,8 +402,8 @@ Partial Public Class Form1
                 MesZuPhaseDiff(Comperators(3), TB3Phase)
                 Me.Refresh()
                 Schreiben("MWIN:CWIN " & Devices(2).WinText)
-                Kurvenladen(2, arr1, Chart1, TimeWave2)
-                KLadenundAuswerten(2, arr2, Chart1, TimeWave2)
+                Kurvenladen(2, arr1, TCH2, TimeWave2)
+                KLadenundAuswerten(2, arr2, TCH2, TimeWave2)
                 TB2Testpeak.Text = Devices(2).Peak
                 General.Coil = 2
 
@@ -414,8 +414,8 @@ Partial Public Class Form1
                 Me.Refresh()
 
                 Schreiben("MWIN:CWIN " & Devices(1).WinText)
-                Kurvenladen(1, arr1, MainChart, TimeWave1)
-                KLadenundAuswerten(1, arr1, MainChart, TimeWave1)
+                Kurvenladen(1, arr1, TCH1, TimeWave1)
+                KLadenundAuswerten(1, arr1, TCH1, TimeWave1)
                 TB1Testpeak.Text = Devices(1).Peak
                 General.Coil = 1
 

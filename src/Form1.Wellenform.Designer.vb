@@ -5,7 +5,7 @@ Partial Class Form1
     Friend WithEvents BTEXt8 As Button
     Friend WithEvents GroupBox18 As GroupBox
     Friend WithEvents BTSSave As Button
-    Friend WithEvents BTSClaer As Button
+    Friend WithEvents BTSClear As Button
     Friend WithEvents CBSON As CheckBox
     Friend WithEvents GroupBox13 As GroupBox
     Friend WithEvents Button4 As Button

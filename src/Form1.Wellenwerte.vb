@@ -156,10 +156,10 @@ Partial Public Class Form1
                 A = A & "Pass/Fail; " & Devices(1).Pass & vbCrLf
                 A = A & "Time [µs];standard wave; test wave" & vbCrLf
                 ' Exactly 6500 points are written, so every series read here must hold at least
-                ' that many. If StatusSeries01 is empty, nw(1) keeps its initial 0.
+                ' that many. If SWave1 is empty, nw(1) keeps its initial 0.
                 For i = 0 To 6499
                     w = TimeWave1.XValues(i)
-                    If StatusSeries01.YValues.Count > 0 Then nw(1) = StatusSeries01.YValues(i)
+                    If SWave1.YValues.Count > 0 Then nw(1) = SWave1.YValues(i)
                     vw(1) = TimeWave1.YValues(i)
                     A = A & w & " ;" & nw(1) & ";" & vw(1) & vbCrLf
                 Next
@@ -168,7 +168,7 @@ Partial Public Class Form1
                 A = A & "Time [µs];standard wave; test wave 1;test wave 2" & vbCrLf
                 For i = 0 To 6499
                     w = TimeWave1.XValues(i)
-                    If StatusSeries01.YValues.Count > 0 Then nw(1) = StatusSeries01.YValues(i)
+                    If SWave1.YValues.Count > 0 Then nw(1) = SWave1.YValues(i)
                     vw(1) = TimeWave1.YValues(i)
                     vw(2) = TimeWave2.YValues(i)
                     A = A & w & " ;" & nw(1) & ";" & vw(1) & ";" & vw(2) & vbCrLf
@@ -186,7 +186,7 @@ Partial Public Class Form1
                 A = A & "Time [µs];standard wave; test wave 1;test wave 2;test wave 3" & vbCrLf
                 For i = 0 To 6499
                     w = TimeWave1.XValues(i)
-                    If StatusSeries01.YValues.Count > 0 Then nw(1) = StatusSeries01.YValues(i)
+                    If SWave1.YValues.Count > 0 Then nw(1) = SWave1.YValues(i)
                     vw(1) = TimeWave1.YValues(i)
                     vw(2) = TimeWave2.YValues(i)
                     vw(3) = TimeWave3.YValues(i)
@@ -197,7 +197,7 @@ Partial Public Class Form1
                 A = A & "Time [µs];standard wave; test wave 1;test wave 2;test wave 3;test wave 4" & vbCrLf
                 For i = 0 To 6499
                     w = TimeWave1.XValues(i)
-                    If StatusSeries01.YValues.Count > 0 Then nw(1) = StatusSeries01.YValues(i)
+                    If SWave1.YValues.Count > 0 Then nw(1) = SWave1.YValues(i)
                     vw(1) = TimeWave1.YValues(i)
                     vw(2) = TimeWave2.YValues(i)
                     vw(3) = TimeWave3.YValues(i)
@@ -325,7 +325,7 @@ Partial Public Class Form1
         Devices(0).Trigger = sender.text
     End Sub
 
-    Private Sub CBMSVadj_SelectedIndexChanged(sender As Object, e As EventArgs) Handles SVadjComboBox.SelectedIndexChanged
+    Private Sub CBMSVadj_SelectedIndexChanged(sender As Object, e As EventArgs) Handles CBMSVadj.SelectedIndexChanged
         If Geladen = False Then Exit Sub
         If Ändern = False Then Exit Sub
         Schreiben("IVOLT:VADJ " & sender.text)
@@ -367,7 +367,7 @@ Partial Public Class Form1
     End Sub
 
 
-    Private Sub CBMSBDVT_SelectedIndexChanged(sender As Object, e As EventArgs) Handles MsBdvtComboBox.SelectedIndexChanged, BdvtSelectCombo2.SelectedIndexChanged, BdvtSelectCombo3.SelectedIndexChanged, BdvtSelectCombo4.SelectedIndexChanged
+    Private Sub CBMSBDVT_SelectedIndexChanged(sender As Object, e As EventArgs) Handles CBMSBDVT1.SelectedIndexChanged, CBMSBDVT2.SelectedIndexChanged, CBMSBDVT3.SelectedIndexChanged, CBMSBDVT4.SelectedIndexChanged
 
     End Sub
 

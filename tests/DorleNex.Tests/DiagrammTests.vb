@@ -28,7 +28,7 @@ Public Class DiagrammTests
     Public Sub VergleichZeigtDieWellenDerGewähltenSpule(ByVal Eintrag As Integer)
         Dim f = P.Form
         Dim r = Ui(Function()
-                       Dim Standard = {f.StatusSeries01, f.StatusSeries02, f.StatusSeries03, f.StatusSeries04}
+                       Dim Standard = {f.SWave1, f.SWave2, f.SWave3, f.SWave4}
                        Dim Test = {f.TimeWave1, f.TimeWave2, f.TimeWave3, f.TimeWave4}
                        For k As Integer = 0 To 3
                            Standard(k).Clear()
@@ -72,13 +72,13 @@ Public Class DiagrammTests
         EingabeAntwort(Spule)
         Dim r = Ui(Function()
                        ' A standard wave of coil 4 that the file's curve leaves out.
-                       f.StatusSeries04.Clear()
-                       f.StatusSeries04.Add(0, 999)
+                       f.SWave4.Clear()
+                       f.SWave4.Add(0, 999)
                        f.TimeWave4.Clear()
                        f.ComboBox1.SelectedIndex = -1
                        f.TBPstan.Text = "vorher"
                        f.ComboBox1.SelectedIndex = 4
-                       f.StatusSeries04.Clear()
+                       f.SWave4.Clear()
                        Return {Punkte(f.Line1), f.Line2.Count.ToString(), f.TBPstan.Text}
                    End Function)
         Assert.Empty(NeueBoxen().Where(Function(b) b.StartsWith("unerwartet") OrElse b.StartsWith("Fehler")))
@@ -153,7 +153,7 @@ Public Class DiagrammTests
     ''' A double-click on a chart of the measure tab or on TChart1 opens the editor of that chart.
     ''' </summary>
     <Theory>
-    <InlineData("MainChart")>
+    <InlineData("TCH1")>
     <InlineData("TChart1")>
     Public Sub DoppelklickÖffnetDenEditorDesDiagramms(ByVal Name As String)
         Dim Gezeigt As Object = Nothing

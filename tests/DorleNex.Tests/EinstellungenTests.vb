@@ -74,7 +74,7 @@ Public Class EinstellungenTests
                              F.CBCor.Checked = False
                              F.RBBTEST.Checked = True
                              F.CBSON.Checked = True
-                             Klick(F.BTSClaer)
+                             Klick(F.BTSClear)
                          End Sub)
         Assert.Equal({"DISP:WAVE STD", "DISP:WAVE AON"}, l.Take(2))
         Assert.Contains("MFUNC BTEST", l)
@@ -128,7 +128,7 @@ Public Class EinstellungenTests
                                  Tippen("TBSpannung", "1500")
                                  Klick(F.BtVolt)
                                  Klick(F.BTIMin)
-                                 Klick(F.BZIMax)
+                                 Klick(F.BTIMax)
                                  F.TBIEVolt.Text = "1500"
                                  F.TBIStep.Text = "100"
                                  Tippen("TBISVolt", "500")
@@ -284,7 +284,7 @@ Public Class EinstellungenTests
                                  F.TBSVolt1.Text = "500" : F.TBSEnd1.Text = "1500"
                                  Tippen("TBMSStep1", "100")
                                  Tippen("TBMSDelay", "4")
-                                 F.SVadjComboBox.SelectedIndex = 1
+                                 F.CBMSVadj.SelectedIndex = 1
                                  F.CBMSTrig.SelectedIndex = 1
                                  F.CBMSWave.SelectedIndex = 2
                                  F.CBSamp2.SelectedIndex = F.CBSamp2.Items.IndexOf("500k")
@@ -296,7 +296,7 @@ Public Class EinstellungenTests
         Finally
             Senden(w2, "IVOLT:VOLT 1000", "IVOLT:TIMP 3", "IVOLT:EIMP 1", "SRATE:RATE 10MSa/s", "MWIN:CWIN " & Fenster(1), "IVOLT:BVOLT 500,1000,100")
             Ui(Sub()
-                   F.SVadjComboBox.SelectedIndex = 0
+                   F.CBMSVadj.SelectedIndex = 0
                    F.CBMSTrig.SelectedIndex = 0
                    F.CBMSWave.SelectedIndex = 0
                    Tippen("TBMSDelay", "1")

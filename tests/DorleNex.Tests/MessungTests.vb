@@ -121,24 +121,24 @@ Public Class MessungTests
                    f.TSBTrigger.PerformClick()
                    f.TSB1Standard.PerformClick()
                End Sub)
-            Dim Std = Ui(Function() {f.StatusSeries01, f.StatusSeries02, f.StatusSeries03}.Select(AddressOf Tal).ToArray())
+            Dim Std = Ui(Function() {f.SWave1, f.SWave2, f.SWave3}.Select(AddressOf Tal).ToArray())
             Assert.Equal(3, Std.Distinct().Count())
             Ui(Sub() f.TSBGetTestWave.PerformClick())
             Dim Test = Ui(Function() {f.TimeWave1, f.TimeWave2, f.TimeWave3}.Select(AddressOf Tal).ToArray())
             For k As Integer = 0 To 2
                 Assert.InRange(Test(k), Std(k) - 2, Std(k) + 2)
             Next
-            Assert.Equal(Std, Ui(Function() {f.StatusSeries01, f.StatusSeries02, f.StatusSeries03}.Select(AddressOf Tal).ToArray()))
+            Assert.Equal(Std, Ui(Function() {f.SWave1, f.SWave2, f.SWave3}.Select(AddressOf Tal).ToArray()))
             ' Single waves of coil 1, while the device is still on coil 3.
             Ui(Sub()
                    f.TimeWave1.Clear()
-                   f.StatusSeries01.Clear()
+                   f.SWave1.Clear()
                    f.TSMTW1.PerformClick()
                    f.TSMSTW1.PerformClick()
                End Sub)
             Assert.Equal(Test(0), Ui(Function() Tal(f.TimeWave1)))
-            Assert.Equal(Std(0), Ui(Function() Tal(f.StatusSeries01)))
-            Assert.Equal(6500, Ui(Function() f.StatusSeries01.Count))
+            Assert.Equal(Std(0), Ui(Function() Tal(f.SWave1)))
+            Assert.Equal(6500, Ui(Function() f.SWave1.Count))
             Assert.DoesNotContain("", Ui(Function() {f.TB1Voltpeak.Text, f.TB2Voltpeak.Text, f.TB3Voltpeak.Text, f.TB1Testpeak.Text, f.TB2Testpeak.Text, f.TB3Testpeak.Text}))
             Assert.Empty(NeueBoxen())
         Finally
@@ -152,7 +152,7 @@ Public Class MessungTests
     Public Sub StandardwelleNehmenUndWählenMitIhrerAbtastrate()
         Dim Knöpfe = Ui(Function()
                             f.TC1.SelectedTab = f.TBMEAS
-                            Return {f.ScopeButton, f.BTStOsam, f.BTSTSeq}
+                            Return {f.BTStOcY, f.BTStOsam, f.BTSTSeq}
                         End Function)
         For Each b In Knöpfe
             Ui(Sub() b.PerformClick())
@@ -174,7 +174,7 @@ Public Class MessungTests
             Assert.Contains("SWAVE:CHO", Log)
             ' 10 µs a sample, as at every other place that reads the rate.
             Assert.Equal(10.0, CDbl(Devices(1).Zeit_MW), 3)
-            Assert.InRange(Ui(Function() f.StatusSeries01.XValues(6499)), 51191.0, 51193.0)
+            Assert.InRange(Ui(Function() f.SWave1.XValues(6499)), 51191.0, 51193.0)
             ' With a standard a coil, the coil's rate box keeps the rate.
             Ui(Sub()
                    f.CBStdMode.Text = "Multi Std"
@@ -267,7 +267,7 @@ Public Class MessungTests
             General.KurveLaden = "Alle"
             General.CSV = "Aus"
             Ui(Sub()
-                   f.StatusSeries02.Clear()    ' no standard waves fetched
+                   f.SWave2.Clear()    ' no standard waves fetched
                    f.TSBTrigger.PerformClick()
                End Sub)
             DateiAntwort(Datei)
@@ -481,7 +481,7 @@ Public Class MessungTests
             Devices(2).Pass = Pass
             Dim Anzahl = Ui(Function()
                                 f.TimeWave2.Clear()
-                                f.Kurvenladen(2, New Char(13002) {}, f.Chart1, f.TimeWave2)
+                                f.Kurvenladen(2, New Char(13002) {}, f.TCH2, f.TimeWave2)
                                 Return f.TimeWave2.Count
                             End Function)
             Assert.Equal(If(Geladen, 6500, 0), Anzahl)
