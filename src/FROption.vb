@@ -19,7 +19,7 @@ Public Class FROption
         CBComport.Text = Communication.ComPort
         CBParity.Text = Communication.Parity
         CBLXT.Text = Communication.TxTerm
-        CBAnschluss.Text = Communication.Abschluss
+        CBAnschluss.Text = Communication.Anschluss
         TBPort.Text = CStr(Communication.Port)
         TBTCPIP.Text = Communication.TCPIP
         TBFest.Text = General.Fmessreihe
@@ -72,7 +72,7 @@ Public Class FROption
         Communication.StopBit = CInt(CBStopbit.Text)
         Communication.Parity = CBParity.Text
         Communication.TxTerm = CBLXT.Text
-        Communication.Abschluss = CBAnschluss.Text
+        Communication.Anschluss = CBAnschluss.Text
         If CBAnschluss.SelectedIndex = 0 Then
             Communication.Lan = False
         Else
@@ -94,7 +94,7 @@ Public Class FROption
         Inidatei.WertSchreiben("COM", "Stopbit", CStr(Communication.StopBit))
         Inidatei.WertSchreiben("COM", "TxTerm", Communication.TxTerm)
         Inidatei.WertSchreiben("Com", "Parity", Communication.Parity)
-        Inidatei.WertSchreiben("Com", "Anschluss", Communication.Abschluss)
+        Inidatei.WertSchreiben("Com", "Anschluss", Communication.Anschluss)
         Inidatei.WertSchreiben("LAN", "Port", CStr(Communication.Port))
         Inidatei.WertSchreiben("LAN", "TCPIP", Communication.TCPIP)
         Inidatei.WertSchreiben("Allg", "MROption", CStr(General.MROption))
@@ -125,7 +125,7 @@ Public Class FROption
         Communication.StopBit = CInt(CBStopbit.Text)
         Communication.Parity = CBParity.Text
         Communication.TxTerm = CBLXT.Text
-        Communication.Abschluss = CBAnschluss.Text
+        Communication.Anschluss = CBAnschluss.Text
         ' The index converts to Boolean: 0 (serial) gives False, and any other value, including
         ' -1, gives True. This matches the If in TSBSpeichern_Click.
         Communication.Lan = CBAnschluss.SelectedIndex
@@ -292,7 +292,7 @@ Public Class FROption
 
     End Sub
 
-    Private Sub TBEXcelPfad_Click(sender As Object, e As EventArgs) Handles BTExcelPfad.Click
+    Private Sub BTExcelPfad_Click(sender As Object, e As EventArgs) Handles BTExcelPfad.Click
         Dim fb As New FolderBrowserDialog
 
         fb.SelectedPath = General.ExcelPfad

@@ -300,9 +300,9 @@ Partial Public Class Form1
 
 
     ''' <summary>
-    ''' Despite its name, this handles FormClosing and releases the port when the form closes.
+    ''' Releases the port when the form closes.
     ''' </summary>
-    Private Sub Form1_MdiChildActivate(sender As Object, e As EventArgs) Handles Me.FormClosing
+    Private Sub Form1_FormClosing(sender As Object, e As EventArgs) Handles Me.FormClosing
         SP1.Close()
     End Sub
 
@@ -344,7 +344,7 @@ Partial Public Class Form1
             ' and the port stays closed.
             Communication.ComPort = TSCPorts.Text
             Inidatei.WertSchreiben("COM", "COMPORT", Communication.ComPort)
-            Geaetabfragen()
+            Gerätabfragen()
         Catch ex As Exception
             MsgBox(ex.Message)
         End Try

@@ -96,7 +96,7 @@ Partial Public Class Form1
 
     End Sub
 
-    Private Sub TabPage1_Click(sender As Object, e As EventArgs) Handles TPMessreihe.Click
+    Private Sub TPMessreihe_Click(sender As Object, e As EventArgs) Handles TPMessreihe.Click
         Debug.Print("")
     End Sub
 

@@ -85,7 +85,7 @@ Partial Public Class Form1
 #End Region
 
 #Region "events Phase position"
-    Private Sub TBPPos_KeyDown(ByVal sender As System.Object, ByVal e As System.Windows.Forms.KeyEventArgs) Handles TBPos.KeyDown
+    Private Sub TBPos_KeyDown(ByVal sender As System.Object, ByVal e As System.Windows.Forms.KeyEventArgs) Handles TBPos.KeyDown
 
 
         If e.KeyCode = Keys.Enter Then
@@ -549,7 +549,7 @@ Partial Public Class Form1
 
     End Sub
 
-    Private Sub TSBfromFile_Click(ByVal sender As Object, ByVal e As System.EventArgs) Handles TSMFromFile.Click
+    Private Sub TSMFromFile_Click(ByVal sender As Object, ByVal e As System.EventArgs) Handles TSMFromFile.Click
         MsgBox(My.Resources.ResEngl.demnaechst)
     End Sub
 
@@ -559,7 +559,7 @@ Partial Public Class Form1
 
     End Sub
 
-    Private Sub TSBtoFile_Click(ByVal sender As Object, ByVal e As System.EventArgs) Handles TSMtofile.Click
+    Private Sub TSMtofile_Click(ByVal sender As Object, ByVal e As System.EventArgs) Handles TSMtofile.Click
         MsgBox(My.Resources.ResEngl.demnaechst)
     End Sub
 

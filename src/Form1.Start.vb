@@ -39,14 +39,14 @@ Partial Public Class Form1
         Communication.StopBit = CInt(Inidatei.WertLesen("COM", "Stopbit", "1", 20))
         Communication.TxTerm = Inidatei.WertLesen("COM", "TxTerm", "LF", 10)
         Communication.Parity = Inidatei.WertLesen("COM", "Parity", "NONE", 10)
-        Communication.Abschluss = Inidatei.WertLesen("COM", "Anschluss", "RS 232 / USBCDC", 20)
+        Communication.Anschluss = Inidatei.WertLesen("COM", "Anschluss", "RS 232 / USBCDC", 20)
         Communication.Port = CInt(Inidatei.WertLesen("LAN", "Port", "32", 10))
         Communication.TCPIP = Inidatei.WertLesen("LAN", "TCPIP", "192.168.178.49", 20)
 
         SP1 = New IO.Ports.SerialPort
         ' The match is case-sensitive. Only an "Anschluss" value containing "TCP" selects the
         ' network path.
-        If Communication.Abschluss.Contains("TCP") Then
+        If Communication.Anschluss.Contains("TCP") Then
             Communication.Lan = True
         Else
             Communication.Lan = False
@@ -105,7 +105,7 @@ Partial Public Class Form1
             Devices(0).Wtype = Abfragen("MWIN:WTYP?")
             TabRowSize(Devices(0).Wtype)
             If General.Gerät = Nothing Then
-                Geaetabfragen()
+                Gerätabfragen()
             End If
             ' Ändern stays False while the controls are filled. It is set back to True after the
             ' block.
@@ -397,7 +397,7 @@ Partial Public Class Form1
     ''' Reads *IDN? to find the model, serial and version, then fills the display list and
     ''' sample-rate combos from the model's resources.
     ''' </summary>
-    Private Sub Geaetabfragen()
+    Private Sub Gerätabfragen()
         Dim Tstr As String
         ' This only runs while CBSamp is empty. A second call would otherwise add every sample
         ' rate twice.

@@ -333,7 +333,7 @@ Partial Public Class Form1
 
     End Sub
 
-    Private Sub TBIImp_KeyDown1(sender As Object, e As KeyEventArgs) Handles TBTImp1.KeyDown, TBTImp2.KeyDown, TBTImp3.KeyDown, TBTImp4.KeyDown
+    Private Sub TBTImp_KeyDown(sender As Object, e As KeyEventArgs) Handles TBTImp1.KeyDown, TBTImp2.KeyDown, TBTImp3.KeyDown, TBTImp4.KeyDown
         If Not Geladen Then Exit Sub
         If e.KeyCode = System.Windows.Forms.Keys.Enter Then
             If IsNumeric(sender.text) Then

@@ -320,7 +320,7 @@ ne:
         Public Parity As String
 
         Public TxTerm As String
-        Public Abschluss As String
+        Public Anschluss As String
         Public Lan As Boolean
         Public TCPIP As String
         Public Port As Integer
