@@ -18,7 +18,7 @@ Public Module DeviceLink
         Dim NewType As String = ""
         Select Case t
             Case "1Coil", "One Coil"
-                NewType = ("One Coil")
+                NewType = "One Coil"
                 TCoil.Add("AG")
                 TCoil.Add("BG")
                 TCoil.Add("CG")
@@ -78,13 +78,13 @@ Public Module DeviceLink
         Dim NewType As String
         Select Case t
             Case "One Coil"
-                NewType = ("1Coil")
+                NewType = "1Coil"
             Case "Two Coil"
-                NewType = ("2Coil")
+                NewType = "2Coil"
             Case "Three Coil"
-                NewType = ("3Coil")
+                NewType = "3Coil"
             Case "Four Coil"
-                NewType = ("4Coil")
+                NewType = "4Coil"
             Case "3 phase 4 wire"
                 NewType = "3P4W"
             Case "3 phase 3 wire"
@@ -98,7 +98,6 @@ Public Module DeviceLink
     ''' writes Devices(4).
     ''' </summary>
     Public Sub WireTest(ByVal t As String)
-        Dim Ty As String = Devices(0).Wtype
         ' An unmatched test channel leaves CCoil empty and MaxCoil unchanged.
         CCoil.Clear()
         Select Case t

@@ -65,8 +65,6 @@ Public Class FROption
     End Sub
 
     Private Sub TSBSpeichern_Click(sender As Object, e As EventArgs) Handles TSBSpeichern.Click
-        Dim i As Integer
-
         Communication.Boud = CInt(CBBoud.Text)
         Communication.DataBit = CInt(CBDatabit.Text)
         Communication.StopBit = CInt(CBStopbit.Text)
@@ -118,7 +116,6 @@ Public Class FROption
 
     Private Sub TSBTest_Click(sender As Object, e As EventArgs) Handles TSBTest.Click
         Dim paritya As Integer
-        Dim i As Integer
 
         Communication.Boud = CInt(CBBoud.Text)
         Communication.DataBit = CInt(CBDatabit.Text)

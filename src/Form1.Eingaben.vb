@@ -8,7 +8,7 @@ Imports System.Math
 Partial Public Class Form1
     Inherits System.Windows.Forms.Form
 
-#Region "Register4-Turbo"
+#Region "Eingaben"
     Private Sub TBAStart_Ende_KeyDown(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyEventArgs) Handles TBAStart1.KeyDown, TBAEnde1.KeyDown, TBAStart2.KeyDown, TBAStart3.KeyDown, TBAStart4.KeyDown, TBAEnde2.KeyDown, TBAEnde3.KeyDown, TBAEnde4.KeyDown
         Dim Istart, IEnde As Integer
 

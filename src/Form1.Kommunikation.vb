@@ -5,9 +5,7 @@ Partial Public Class Form1
         Dim amax As String
         Dim Wert As Integer = 13002
         Dim WertEmpfangen As Date
-        Dim Stor As String
-        Stor = General.KurveLaden
-        Select Case Stor
+        Select Case General.KurveLaden
             Case "Alle"
                 System.Threading.Thread.Sleep(150)
                 Schreiben("FETC:TWAVE?")
@@ -233,22 +231,17 @@ Partial Public Class Form1
 
     Private Sub CBSampx_SelectedIndexChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles CBSamp11.SelectedIndexChanged, CBSamp12.SelectedIndexChanged, CBSamp13.SelectedIndexChanged, CBSamp14.SelectedIndexChanged
         Dim text As String
-        Dim sam As Integer
         text = sender.text
 
         Select Case sender.name
             Case "CBSamp11"
                 CBSamp1.Text = text
-                sam = 1
             Case "CBSamp12"
                 CBSamp2.Text = text
-                sam = 2
             Case "CBSamp13"
-                sam = 3
                 CBSamp3.Text = text
 
             Case "CBSamp14"
-                sam = 4
                 CBSamp4.Text = text
 
         End Select
@@ -291,9 +284,7 @@ Partial Public Class Form1
     End Sub
 #Region "Display"
     Private Sub LBDisp_SelectedIndexChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles LBDisp.SelectedIndexChanged
-        Dim SS As String = "DISP:PAGE "
-        SS = SS & LBDisp.Text
-        Schreiben(SS)
+        Schreiben("DISP:PAGE " & LBDisp.Text)
 
     End Sub
 #End Region

@@ -1,5 +1,4 @@
 Imports ClassIniDatei
-Imports sev.Lock
 
 Partial Public Class Form1
     Inherits System.Windows.Forms.Form

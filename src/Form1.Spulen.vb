@@ -227,11 +227,9 @@ Partial Public Class Form1
     End Sub
 
     Private Sub TSBLesen_Click(ByVal sender As Object, ByVal e As System.EventArgs) Handles TSBLesen.Click
-        Dim sp As Integer
         ' The sweep moves the combo through every coil, so the user's selection is restored at the
         ' end.
         Dim ll As Integer = CBCurcoil1.SelectedIndex
-        sp = CBCurcoil1.SelectedIndex + 1
         AlleFragen()
         For x = 1 To General.MaxCoil
             General.Coil = x

@@ -174,7 +174,7 @@ Partial Public Class Form1
 
                 Dim KunrStr As String = sender.name
                 ' The window selected below uses the digit from the sender's name too.
-                Dim Kunr As String = KunrStr.Substring(sender.name.ToString.Length - 1, 1)
+                Dim Kunr As String = KunrStr.Substring(KunrStr.Length - 1, 1)
 
                 Schreiben("MWIND:CWIN " & CBCurcoil1.Items(Kunr - 1))
 
@@ -285,10 +285,7 @@ Partial Public Class Form1
         ' This is an 8-second deadline for the busy-wait, which blocks the UI thread.
         Dim TimeSw As Date = DateTime.Now.AddSeconds(8)
 
-        Dim Anz As Integer
-        Anz = 13000 + 1
-
-        Dim Anzahl As Integer = Anz
+        Dim Anzahl As Integer = 13001
 
         ' The reply must reach 13001 bytes. SWaveAusw reads the first 13000 as 6500 hex pairs.
         While SP1.BytesToRead < Anzahl
@@ -486,7 +483,7 @@ Partial Public Class Form1
                 Kuco = 4
             End If
             Kurve.Clear()
-            For I = 0 To 2000 * 3 + 499
+            For I = 0 To 6499
                 Kurve.Add(ZArray(Kunr, Punktzeiger), WArray(Kunr, Punktzeiger) * Devices(Kuco).fak)
                 Punktzeiger = Punktzeiger + 1
             Next
@@ -590,7 +587,7 @@ Partial Public Class Form1
         AS0 = Abfragen("MEAS:FREQ?")
         AS0 = AS0.Replace(";", "")
 
-        Dim OD() As String = AS0.Split(CChar(","))
+        Dim OD() As String = AS0.Split(","c)
 
         ' The reply needs at least two comma-separated values. For example, 325 / 650 * 10 gives
         ' "5.00".
@@ -598,7 +595,7 @@ Partial Public Class Form1
         TBMFE.Text = (OD(1) / 650 * TBWTime.Text).ToString("F2")
 
         AS0 = Abfragen("MEAS:TIME?").Replace(";", "")
-        OD = AS0.Split(CChar(","))
+        OD = AS0.Split(","c)
         TBMTS.Text = OD(0)
         TBMTE.Text = OD(1)
 

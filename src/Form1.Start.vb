@@ -66,7 +66,7 @@ Partial Public Class Form1
         End If
         Ssend.Erster = " "
         Ssend.Zweiter = " "
-        Ssend.Wert = CStr(0)
+        Ssend.Wert = "0"
         Ssend.WertHolen = False
         Dim porte() As String
         porte = IO.Ports.SerialPort.GetPortNames

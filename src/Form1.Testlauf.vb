@@ -1,7 +1,6 @@
 Imports DorleNex.DeviceLink
 Imports System.IO.Ports
 Imports System.Threading
-Imports sev.Mathematics
 Imports ClassIniDatei
 Imports Steema.TeeChart
 
@@ -487,14 +486,14 @@ Partial Public Class Form1
             If Comperators(i).AreaState = "On" Then
                 Comperators(i).AreaVal = CSng(pp(1))
                 ' The "%" format multiplies by 100, e.g. 0.0123 is shown as "1.23 %".
-                Comperators(i).AreaText = CStr(Comperators(i).AreaVal.ToString("##0.00 %"))
+                Comperators(i).AreaText = Comperators(i).AreaVal.ToString("##0.00 %")
             Else
                 Comperators(i).AreaVal = 0
                 Comperators(i).AreaText = "--"
             End If
             If Comperators(i).ZoneState = "On" Then
                 Comperators(i).ZoneVal = CSng(pp(3))
-                Comperators(i).Zonetext = CStr(Comperators(i).ZoneVal.ToString("##0.00 %"))
+                Comperators(i).Zonetext = Comperators(i).ZoneVal.ToString("##0.00 %")
             Else
                 Comperators(i).ZoneVal = 0
                 Comperators(i).Zonetext = "--"
@@ -504,14 +503,14 @@ Partial Public Class Form1
                 Comperators(i).CorVal = CSng(pp(5))
                 ' Corona is formatted as a plain number, without the percent scaling used for the
                 ' other results.
-                Comperators(i).Cortext = CStr(Comperators(i).CorVal.ToString("##0.00 "))
+                Comperators(i).Cortext = Comperators(i).CorVal.ToString("##0.00 ")
             Else
                 Comperators(i).CorVal = 0
                 Comperators(i).Cortext = "--"
             End If
             If Comperators(i).PhaState = "On" Then
                 Comperators(i).PhaVal = CSng(pp(7))
-                Comperators(i).PhaText = CStr(Comperators(i).PhaVal.ToString("##0.00 %"))
+                Comperators(i).PhaText = Comperators(i).PhaVal.ToString("##0.00 %")
             Else
                 Comperators(i).PhaVal = 0
                 Comperators(i).PhaText = "--"

@@ -3,7 +3,6 @@ Imports System.Threading
 Imports System.Threading.Thread
 
 Imports Steema.TeeChart
-Imports Steema.TeeChart.Drawing
 Imports Steema.TeeChart.Styles
 Imports ColorLine = Steema.TeeChart.Tools.ColorLine
 
@@ -124,10 +123,6 @@ Partial Public Class Form1
 
 
     Private Sub RSBExcel_Click(sender As Object, e As EventArgs) Handles RSBExcel.Click, TSB1Export.Click
-        Dim A As String
-        Dim w As Single
-        Dim nw(4), vw(4) As Single
-
         SaveFileDialog1.Filter = "(*.csv)|*.csv"
         SaveFileDialog1.InitialDirectory = My.Settings.Savedir
         SaveFileDialog1.FileName = General.CsvFile

@@ -1,5 +1,5 @@
 Imports System.Windows.Forms
-Imports sev.Lock.modLock   '  Sicherheits Lock
+Imports DorleNex.modLock   '  Sicherheits Lock
 Public Class frmRegister
 
 

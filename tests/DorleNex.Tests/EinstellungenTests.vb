@@ -1,5 +1,5 @@
 ''' <summary>
-''' The settings jobs (J9, J13-J22) through Form1's handlers with SP1 on the device stand-in: the
+''' The settings of the function and setup tabs through Form1's handlers with SP1 on the device stand-in: the
 ''' commands each sends (ListBox1 logs them), what the device then answers and what the window
 ''' shows; then the rules these handlers share. Each test puts the device back as it found it.
 ''' </summary>
