@@ -1,7 +1,8 @@
 ''' <summary>
-''' The settings of the function and setup tabs through Form1's handlers with SP1 on the device stand-in: the
-''' commands each sends (ListBox1 logs them), what the device then answers and what the window
-''' shows; then the rules these handlers share. Each test puts the device back as it found it.
+''' The settings of the function and setup tabs through Form1's handlers with SP1 on the device
+''' stand-in: the commands each sends (ListBox1 logs them), what the device then answers and what
+''' the window shows; then the rules these handlers share. Each test puts the device back as it
+''' found it.
 ''' </summary>
 <Collection("Programm")>
 Public Class EinstellungenTests
